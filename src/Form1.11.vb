@@ -1,0 +1,537 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Private y As DateTime
+    Private z As DateTime
+    Private aa As DateTime
+    Private ab As DateTime
+    Private ac As DateTime
+    Private ba As DateTime
+    Private bb As DateTime
+    Private bc As DateTime
+    Private bd As DateTime
+    Private be As DateTime
+
+    Private Sub MI_ESPSpinText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ESPSpinText.Click
+
+        If ListView1.SelectedIndices.Count > 0 Then
+            Dim index As Integer = ListView1.SelectedIndices(0)
+            Dim tmpstring, sayit As String
+
+            ' The button caption holds the round state: "2nd Spin" means the first deal is on the
+            ' list, "Next Round" means the final deal is. Any other caption means no deal to read.
+            If Button_NextRound.Text = "2nd Spin" Then
+                sayit = ListView1.Items(index).SubItems(0).Text.ToString
+                tmpstring = "Your 1st Deal was - " + Returnitem(ListView1.Items(index).SubItems(1).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(2).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(3).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(4).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(5).Text)
+                ' DapiESP takes the player name first and the text second. This branch keeps the
+                ' name in sayit, the next branch keeps it in tmpstring, but both send the name
+                ' first.
+                DapiESP(sayit, tmpstring, 5000)
+
+            ElseIf Button_NextRound.Text = "Next Round" Then
+                tmpstring = ListView1.Items(index).SubItems(0).Text.ToString
+                sayit = "Your Last Deal was - " + Returnitem(ListView1.Items(index).SubItems(1).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(2).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(3).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(4).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(5).Text)
+                DapiESP(tmpstring, sayit, 5000)
+
+            Else
+                MsgBox("No Deal Data to Say", MsgBoxStyle.OkOnly)
+            End If
+
+        Else
+            MsgBox("No Avie Selected", MsgBoxStyle.OkOnly)
+        End If
+
+
+    End Sub
+
+
+    Private Sub MI_ReSendALL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ReSendALL.Click
+        'resends the cards for all players 
+
+        Dim sayit As String
+
+        If Button_NextRound.Text = "2nd Spin" Then
+            Dim lang As String = "Dealing your Cards..one moment please.."
+            DapiSpeak(lang, 5000)
+            Dim cnt1 As Integer
+            Dim t2, u, v, w, x1, y1, z1 As Integer
+            Dim r2, column, playername As String
+            Dim column1, column2, column3 As String
+            Dim ts As TimeSpan
+
+            For cnt1 = 0 To ListView1.Items.Count - 1
+
+                playername = ListView1.Items(cnt1).SubItems(0).Text
+
+                ' y is stamped before the message is built and sent, so the sending time counts
+                ' toward ESPinterval rather than adding to it.
+                y = Now
+
+                ' The cell text is converted implicitly to Integer, so text that is not a number
+                ' throws here and stops the resend partway through the list.
+                v = ListView1.Items(cnt1).SubItems(1).Text
+                w = ListView1.Items(cnt1).SubItems(2).Text
+                x1 = ListView1.Items(cnt1).SubItems(3).Text
+                y1 = ListView1.Items(cnt1).SubItems(4).Text
+                z1 = ListView1.Items(cnt1).SubItems(5).Text
+
+                ' Card numbers are padded to two digits so every field in the message has the same
+                ' width, e.g. 7 -> "07", 12 -> "12".
+                If v < 10 Then
+                    r2 = "0" + v.ToString
+                Else
+                    r2 = v
+                End If
+
+                If w < 10 Then
+                    column1 = "0" + w.ToString
+                Else
+                    column1 = w
+                End If
+
+                If x1 < 10 Then
+                    column2 = "0" + x1.ToString
+                Else
+                    column2 = x1
+                End If
+
+                If y1 < 10 Then
+                    column3 = "0" + y1.ToString
+                Else
+                    column3 = y1
+                End If
+
+                If z1 < 10 Then
+                    column = "0" + z1.ToString
+                Else
+                    column = z1
+                End If
+
+                ' myarrday and myarrday2 are parallel arrays, so a player's points sit at the same
+                ' index as the name. A name that is not found gives -1, and GetValue then throws.
+                t2 = Array.IndexOf(myarrday, playername)
+
+                u = myarrday2.GetValue(t2)
+
+                ' The message is built as, e.g., "FIRST:xxx07xxx12xxx03xxx44xxx09:xx150x", with
+                ' five padded cards and then the points. The final round sends the same format
+                ' with a "FINAL" prefix.
+                sayit = "FIRST:xxx" + r2.ToString() + "xxx" + column1.ToString() + "xxx" + column2.ToString() + "xxx" + column3.ToString() + "xxx" + column.ToString() + ":xx" + u.ToString() + "x"
+
+                DapiESP(playername, sayit, 5000)
+
+                ba = Now
+                ts = ba.Subtract(y)
+                'to slow the sending of data down
+                Do While ts.TotalMilliseconds < ESPinterval
+                    ba = Now
+                    ts = ba.Subtract(y)
+                Loop
+            Next
+
+            sayit = " ** Redeal your cards now ** "
+            DapiSpeak(sayit, 5000)
+
+        ElseIf Button_NextRound.Text = "Next Round" Then
+
+            sayit = " ** Redealing Last Cards ** "
+            DapiSpeak(sayit, 5000)
+
+            Dim cnt1 As Integer
+            Dim t2, u, v, w, x1, y1, z1 As Integer
+            Dim r3, column, playername As String
+            Dim column1, column2, column3 As String
+            Dim ts As TimeSpan
+
+            For cnt1 = 0 To ListView1.Items.Count - 1
+
+                playername = ListView1.Items(cnt1).SubItems(0).Text
+
+                y = Now
+
+                v = ListView1.Items(cnt1).SubItems(1).Text
+                w = ListView1.Items(cnt1).SubItems(2).Text
+                x1 = ListView1.Items(cnt1).SubItems(3).Text
+                y1 = ListView1.Items(cnt1).SubItems(4).Text
+                z1 = ListView1.Items(cnt1).SubItems(5).Text
+
+                If v < 10 Then
+                    r3 = "0" + v.ToString
+                Else
+                    r3 = v
+                End If
+
+                If w < 10 Then
+                    column1 = "0" + w.ToString
+                Else
+                    column1 = w
+                End If
+
+                If x1 < 10 Then
+                    column2 = "0" + x1.ToString
+                Else
+                    column2 = x1
+                End If
+
+                If y1 < 10 Then
+                    column3 = "0" + y1.ToString
+                Else
+                    column3 = y1
+                End If
+
+                If z1 < 10 Then
+                    column = "0" + z1.ToString
+                Else
+                    column = z1
+                End If
+
+                t2 = Array.IndexOf(myarrday, playername)
+
+                u = myarrday2.GetValue(t2)
+
+                sayit = "FINAL:xxx" + r3.ToString() + "xxx" + column1.ToString() + "xxx" + column2.ToString() + "xxx" + column3.ToString() + "xxx" + column.ToString() + ":xx" + u.ToString() + "x"
+
+                DapiESP(playername, sayit, 5000)
+
+                ba = Now
+                ts = ba.Subtract(y)
+                'to slow the sending of data down
+                Do While ts.TotalMilliseconds < ESPinterval
+                    ba = Now
+                    ts = ba.Subtract(y)
+                Loop
+            Next
+
+            sayit = " ** Redeal your cards now ** "
+            DapiSpeak(sayit, 5000)
+
+        Else
+            MsgBox("No Spin Data to Say", MsgBoxStyle.OkOnly)
+        End If
+
+    End Sub
+
+    Private Sub Button_AllGood_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_AllGood.Click
+        'List players and winning hands
+
+        Me.Enabled = False
+        Dim nonelisted As Boolean = True
+        z = Now
+        Dim lang As String
+        Dim ts As TimeSpan
+        Dim i As Integer
+
+        lang = "Listing All Good Deals's"
+
+        DapiSpeak(lang, 5000)
+
+        bb = Now
+        ts = bb.Subtract(z)
+        'for a simple delay
+        Do While ts.TotalMilliseconds < interval
+            bb = Now
+            ts = bb.Subtract(z)
+        Loop
+
+        For i = 0 To (ListView1.Items.Count - 1)
+            ' A non-empty column 7 marks a player with a good hand. Rows with nothing in it are
+            ' not read out.
+            If ListView1.Items(i).SubItems(7).Text <> "" Then
+
+                nonelisted = False
+                ' The start time is reset for each player, so every line gets its own full
+                ' interval before the next one.
+                z = Now
+                lang = ListView1.Items(i).SubItems(0).Text & " - " & ListView1.Items(i).SubItems(7).Text.ToString
+                DapiSpeak(lang, 5000)
+
+                bb = Now
+                ts = bb.Subtract(z)
+                'for a simple delay
+                Do While ts.TotalMilliseconds < interval
+                    bb = Now
+                    ts = bb.Subtract(z)
+                Loop
+
+            End If
+        Next
+
+        ' The closing line depends on whether anyone was read out, so an empty result still gets a
+        ' spoken reply.
+        If nonelisted = True Then
+            lang = "No one scored this Deal"
+            DapiSpeak(lang, 5000)
+
+        Else
+            lang = " ** End Of List ** "
+            DapiSpeak(lang, 5000)
+
+        End If
+        Me.Enabled = True
+    End Sub
+
+    Private Sub MI_EveryonesGood_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_EveryonesGood.Click
+        'List players and winning hands
+
+        Me.Enabled = False
+        Dim nonelisted As Boolean = True
+        aa = Now
+        Dim lang As String
+        Dim ts As TimeSpan
+        Dim i As Integer
+
+        lang = "Listing All Good Deals's"
+
+        DapiSpeak(lang, 5000)
+
+        bc = Now
+        ts = bc.Subtract(aa)
+        'for a simple delay
+        Do While ts.TotalMilliseconds < interval
+            bc = Now
+            ts = bc.Subtract(aa)
+        Loop
+
+        For i = 0 To (ListView1.Items.Count - 1)
+            If ListView1.Items(i).SubItems(7).Text <> "" Then
+
+                nonelisted = False
+                aa = Now
+
+                ' Same listing as the good-deals button, but each line also reads the five cards
+                ' before the hand name.
+                lang = ListView1.Items(i).SubItems(0).Text + " - " + Returnitem(ListView1.Items(i).SubItems(1).Text) + ", " + _
+                Returnitem(ListView1.Items(i).SubItems(2).Text) + ", " + _
+                Returnitem(ListView1.Items(i).SubItems(3).Text) + ", " + _
+                Returnitem(ListView1.Items(i).SubItems(4).Text) + ", " + _
+                Returnitem(ListView1.Items(i).SubItems(5).Text) + " - (" + ListView1.Items(i).SubItems(7).Text.ToString + ")"
+
+                DapiSpeak(lang, 5000)
+
+                bc = Now
+                ts = bc.Subtract(aa)
+                'for a simple delay
+                Do While ts.TotalMilliseconds < interval
+                    bc = Now
+                    ts = bc.Subtract(aa)
+                Loop
+
+            End If
+        Next
+
+        If nonelisted = True Then
+            lang = "No one scored this Deal"
+            DapiSpeak(lang, 5000)
+
+        Else
+            lang = " ** End Of List ** "
+            DapiSpeak(lang, 5000)
+
+        End If
+        Me.Enabled = True
+    End Sub
+    Private Sub CB_AlwaysOnTop_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_AlwaysOnTop.CheckedChanged
+        'to keep the window on top or not
+
+        If (CB_AlwaysOnTop.Checked = True) Then
+            Me.TopMost = True
+        Else
+            Me.TopMost = False
+        End If
+    End Sub
+
+    Private Sub MI_ListPlayersOnly_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ListPlayersOnly.Click
+        'List players
+
+        Me.Enabled = False
+        ab = Now
+        Dim lvsi As ListViewItem.ListViewSubItem
+        Dim i As Integer
+        Dim ts As TimeSpan
+        Dim lang As String
+
+        ' With no players, the spoken count is the only output. The loop below runs zero times and
+        ' no end marker is said.
+        If ListView1.Items.Count = 0 Then
+            lang = "There are No Players Yet"
+            DapiSpeak(lang, 5000)
+        ElseIf ListView1.Items.Count = 1 Then
+            lang = "There is 1 Player on the list :-"
+            DapiSpeak(lang, 5000)
+        Else
+            lang = "There are " & ListView1.Items.Count.ToString & " Players on the list :-"
+            DapiSpeak(lang, 5000)
+        End If
+
+        bd = Now
+        ts = bd.Subtract(ab)
+        'for a simple delay
+        Do While ts.TotalMilliseconds < interval
+            bd = Now
+            ts = bd.Subtract(ab)
+        Loop
+
+        For i = 0 To (ListView1.Items.Count - 1)
+            ab = Now
+            lvsi = ListView1.Items(i).SubItems(0)
+            lang = lvsi.Text
+
+            DapiSpeak(lang, 5000)
+            lvsi.Text = lang
+
+            bd = Now
+            ts = bd.Subtract(ab)
+            'for a simple delay
+            Do While ts.TotalMilliseconds < interval
+                bd = Now
+                ts = bd.Subtract(ab)
+            Loop
+
+        Next
+
+        ' The end marker is only said for two or more players, because a single name needs no
+        ' closing line.
+        If ListView1.Items.Count > 1 Then
+            lang = " + End of List + "
+            DapiSpeak(lang, 5000)
+        End If
+        Me.Enabled = True
+    End Sub
+
+    Private Sub MI_SayAllSpins_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_SayAllSpins.Click
+        'list everyones cards
+
+        Me.Enabled = False
+
+        If ListView1.Items.Count > 0 Then
+
+            ac = Now
+            Dim i As Integer
+            Dim lang As String
+            Dim ts As TimeSpan
+
+            lang = "Listing Everyones Cards"
+
+            DapiSpeak(lang, 5000)
+
+            be = Now
+            ts = be.Subtract(ac)
+            Do While ts.TotalMilliseconds < interval
+                be = Now
+                ts = be.Subtract(ac)
+            Loop
+
+            For i = 0 To (ListView1.Items.Count - 1)
+
+                ' Players with no cards in the first card column are skipped, so they get no line
+                ' in the listing.
+                If ListView1.Items(i).SubItems(1).Text <> "" Then
+
+                    ac = Now
+
+                    lang = ListView1.Items(i).SubItems(0).Text + " - " + Returnitem(ListView1.Items(i).SubItems(1).Text) + ", " + _
+                   Returnitem(ListView1.Items(i).SubItems(2).Text) + ", " + _
+                   Returnitem(ListView1.Items(i).SubItems(3).Text) + ", " + _
+                   Returnitem(ListView1.Items(i).SubItems(4).Text) + ", " + _
+                    Returnitem(ListView1.Items(i).SubItems(5).Text)
+
+                    DapiSpeak(lang, 5000)
+
+                    be = Now
+                    ts = be.Subtract(ac)
+
+                    Do While ts.TotalMilliseconds < interval
+                        be = Now
+                        ts = be.Subtract(ac)
+                    Loop
+
+                End If
+
+            Next
+
+            lang = " ** End Of List ** "
+            DapiSpeak(lang, 5000)
+        Else
+            MsgBox("There are no names to list", MsgBoxStyle.OkOnly)
+        End If
+        Me.Enabled = True
+    End Sub
+
+    Private Sub MI_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_About.Click
+        ' About is given this form, and input here is then disabled while About is open.
+        Dim frmAbout As New About(Me)
+        frmAbout.Show()
+        Me.Enabled = False
+
+    End Sub
+
+    Private Sub MI_ViewBasic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ViewBasic.Click
+        'change the view to basic size
+        MI_ViewNormal.Checked = False
+        MI_ViewBasic.Checked = True
+        BasicDisplay()
+        SaveSettings("")
+    End Sub
+
+    Private Sub MI_ViewNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ViewNormal.Click
+        'change the view to normal size
+        MI_ViewNormal.Checked = True
+        MI_ViewBasic.Checked = False
+        NormalDisplay()
+        SaveSettings("")
+    End Sub
+
+    Private Function NormalDisplay()
+        ' The group boxes' sizes serve as the two window sizes, so resizing a group box in the
+        ' designer changes that view's window size.
+        Me.Size = GB_NormalSize.Size
+        StatusBar1.Visible = True
+        StatusBar1.BringToFront()
+    End Function
+
+    Private Function BasicDisplay()
+        Me.Size = GB_BasicSize.Size
+        ' The basic view hides the status bar and sends it to the back so it takes no space in the
+        ' smaller window.
+        StatusBar1.Visible = False
+        StatusBar1.SendToBack()
+    End Function
+
+    Private Sub Button_SayRoundPoints_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_SayRoundPoints.Click
+        say_roundpoints()
+    End Sub
+
+    Private Sub Button_GameTotal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GameTotal.Click
+        say_daypoints()
+    End Sub
+
+    Private Sub MI_SayGoodHand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_SayGoodHand.Click
+
+
+        ' With no selection this does nothing, with no message, unlike the other per-player
+        ' commands.
+        If ListView1.SelectedIndices.Count > 0 Then
+            Dim index As Integer = ListView1.SelectedIndices(0)
+            Dim tmpstring As String
+
+            If ListView1.Items(index).SubItems(7).Text <> "" Then
+
+                ' Any caption other than "2nd Spin" is read as "Last Deal was", including a
+                ' caption that shows no deal has been made.
+                If Button_NextRound.Text = "2nd Spin" Then
+                    tmpstring = ListView1.Items(index).SubItems(0).Text.ToString & " 1st Deal is - " & ListView1.Items(index).SubItems(7).Text.ToString
+                    DapiSpeak(tmpstring, 5000)
+                Else
+                    tmpstring = ListView1.Items(index).SubItems(0).Text.ToString & " Last Deal was - " & ListView1.Items(index).SubItems(7).Text.ToString
+                    DapiSpeak(tmpstring, 5000)
+                End If
+
+            Else
+                MsgBox("This player does not have a good hand to Say", MsgBoxStyle.OkOnly)
+            End If
+
+        End If
+
+    End Sub
+
+End Class
