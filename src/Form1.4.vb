@@ -6,9 +6,7 @@ Partial Public Class Form1
     ''' and af the month reading, and d stamps each week-by-week entry.
     ''' </summary>
     Dim a, b, c, d, n, r, s, ad, ae, af As DateTime
-    Private Declare Function DapiIsVZThere Lib "vzdapi.dll" () As Boolean
-
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByRef txt As String, ByVal Timeout As Integer) As Boolean
+    Dim f, g, h, i, j, k, l, m, o, p, q, u, w, ag, ah, ai, aj, ak, al, am, an, ao, ap, aq, ar, aw, ay, az As DateTime
 
 #Region "Manual Adding of Points"
 
