@@ -227,6 +227,7 @@ Partial Public Class Form1
         Me.RTB_Temp.TabIndex = 46
         Me.RTB_Temp.TabStop = False
         Me.RTB_Temp.Text = "Temp Rich Text Box"
+        Me.RTB_Temp.WordWrap = False
         '
         'Group_regular
         '
@@ -451,6 +452,7 @@ Partial Public Class Form1
         Me.RTB_Points.Size = New System.Drawing.Size(72, 64)
         Me.RTB_Points.TabIndex = 8
         Me.RTB_Points.Text = ""
+        Me.RTB_Points.WordWrap = False
         '
         'GroupBox_Macro
         '
@@ -1646,6 +1648,7 @@ Partial Public Class Form1
         Me.RTB_FileTemp.TabIndex = 46
         Me.RTB_FileTemp.TabStop = False
         Me.RTB_FileTemp.Text = "RTB_FileTemp"
+        Me.RTB_FileTemp.WordWrap = False
         '
         'Label_RoundNumber
         '

@@ -71,6 +71,7 @@ Partial Public Class Form1
 
         If filename = "" Then filename = recoverpath & "\PokerSlotsHost.sof"
         Call Me.RTB_Temp.LoadFile(filename, RichTextBoxStreamType.PlainText)
+        If Not Me.RTB_Temp.Text.EndsWith(vbLf) Then Me.RTB_Temp.AppendText(vbLf)
         For X = 0 To 10
             ' Each key starts after a line feed, because the first line is the file title. The
             ' trailing " = " keeps "PayOuts1" from matching "PayOuts10".
@@ -246,6 +247,7 @@ Partial Public Class Form1
 
         If Not filename = "" Then
             RTB_Points.LoadFile(filename, RichTextBoxStreamType.PlainText)
+            If Not RTB_Points.Text.EndsWith(vbLf) Then RTB_Points.AppendText(vbLf)
             k = InStr(1, RTB_Points.Text, "============Round Points===============")
             p = InStr(1, RTB_Points.Text, "============Daily Points===============")
             x = InStr(1, RTB_Points.Text, "===========Monthly Points==============")

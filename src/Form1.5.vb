@@ -530,6 +530,7 @@ Partial Public Class Form1
                 End If
 
                 RTB_FileTemp.LoadFile(recoverpath + "\PokerSlotsHost.hbu", RichTextBoxStreamType.PlainText)
+                If Not RTB_FileTemp.Text.EndsWith(vbLf) Then RTB_FileTemp.AppendText(vbLf)
                 ListView1.Items.Clear()
                 Dim textpositionStart, textpositionend, Endposition, avieno, SubItemCount, ListViewEnd As Integer
                 textpositionStart = 1
