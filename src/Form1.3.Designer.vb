@@ -104,6 +104,8 @@ Partial Public Class Form1
         Me.MI_ReturnScore = New System.Windows.Forms.MenuItem
         Me.delay_num = New System.Windows.Forms.ComboBox
         Me.Button_oddsExit = New System.Windows.Forms.Button
+        Me.Button_SavePayouts = New System.Windows.Forms.Button
+        Me.Button_LoadPayouts = New System.Windows.Forms.Button
         Me.TB_ManualHoldsAvie = New System.Windows.Forms.TextBox
         Me.Button_UpdateHolds = New System.Windows.Forms.Button
         Me.Label_Reel1 = New System.Windows.Forms.Label
@@ -872,6 +874,7 @@ Partial Public Class Form1
         '
         'Button_NeedsToAnswer
         '
+        Me.Button_NeedsToAnswer.ContextMenu = Me.CM_TieBreaker
         Me.Button_NeedsToAnswer.Enabled = False
         Me.Button_NeedsToAnswer.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button_NeedsToAnswer.Location = New System.Drawing.Point(8, 16)
@@ -1042,6 +1045,24 @@ Partial Public Class Form1
         Me.Button_oddsExit.Size = New System.Drawing.Size(40, 25)
         Me.Button_oddsExit.TabIndex = 60
         Me.Button_oddsExit.Text = "Exit"
+        '
+        'Button_SavePayouts
+        '
+        Me.Button_SavePayouts.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_SavePayouts.Location = New System.Drawing.Point(180, 115)
+        Me.Button_SavePayouts.Name = "Button_SavePayouts"
+        Me.Button_SavePayouts.Size = New System.Drawing.Size(30, 25)
+        Me.Button_SavePayouts.TabIndex = 61
+        Me.Button_SavePayouts.Text = "Save"
+        '
+        'Button_LoadPayouts
+        '
+        Me.Button_LoadPayouts.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button_LoadPayouts.Location = New System.Drawing.Point(212, 115)
+        Me.Button_LoadPayouts.Name = "Button_LoadPayouts"
+        Me.Button_LoadPayouts.Size = New System.Drawing.Size(30, 25)
+        Me.Button_LoadPayouts.TabIndex = 62
+        Me.Button_LoadPayouts.Text = "Load"
         '
         'TB_ManualHoldsAvie
         '
@@ -1414,6 +1435,8 @@ Partial Public Class Form1
         Me.GB_PayOutOdds.Controls.Add(Me.Label43)
         Me.GB_PayOutOdds.Controls.Add(Me.CB_AlwaysOnTop)
         Me.GB_PayOutOdds.Controls.Add(Me.Button_oddsExit)
+        Me.GB_PayOutOdds.Controls.Add(Me.Button_SavePayouts)
+        Me.GB_PayOutOdds.Controls.Add(Me.Button_LoadPayouts)
         Me.GB_PayOutOdds.Controls.Add(Me.NUD_Winnings9)
         Me.GB_PayOutOdds.Controls.Add(Me.Label1)
         Me.GB_PayOutOdds.Controls.Add(Me.Label2)

@@ -366,7 +366,7 @@ Partial Public Class Form1
         GB_PayOutOdds.Visible = True
     End Sub
 
-    Private Sub Button_SavePayouts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_SavePayouts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_SavePayouts.Click
         Dim objSave As New SaveFileDialog()
         objSave.DefaultExt = "*.sof"
         objSave.Filter = "Slots Payout/Odds Files|*.sof"
@@ -375,7 +375,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button_LoadPayouts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_LoadPayouts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_LoadPayouts.Click
         Dim objOpen As New OpenFileDialog()
         objOpen.DefaultExt = "*.sof"
         objOpen.Filter = "Slots Payout/Odds Files|*.sof"

@@ -7,6 +7,8 @@ Partial Class Form1
     Friend WithEvents RTB_Temp As System.Windows.Forms.RichTextBox
     Friend WithEvents TB_Temp As System.Windows.Forms.TextBox
     Friend WithEvents Button_oddsExit As System.Windows.Forms.Button
+    Friend WithEvents Button_SavePayouts As System.Windows.Forms.Button
+    Friend WithEvents Button_LoadPayouts As System.Windows.Forms.Button
     Friend WithEvents CH_Holds As System.Windows.Forms.ColumnHeader
     Friend WithEvents TB_ManualHoldsAvie As System.Windows.Forms.TextBox
     Friend WithEvents Button_UpdateHolds As System.Windows.Forms.Button
