@@ -9,9 +9,9 @@ Public Class About
 
 #Region " Windows Form Designer generated code "
 
-    Public Sub New(ByVal Owner As Form1)
+    Public Sub New(ByVal OwningForm As Form1)
         MyBase.New()
-        MainForm = Owner
+        MainForm = OwningForm
         InitializeComponent()
         Label_Version.Text = "Version " & Form1.version_no
         Label_Updated.Text = "Last Updated " & Form1.LastUpdated
