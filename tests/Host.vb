@@ -182,8 +182,12 @@ Public Class Host
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Answerer IsNot Nothing Then Answerer.Stop()
+        If Answerer IsNot Nothing Then Answerer.Dispose()
         If Not Form.IsDisposed Then Form.Close()
+        ' Mono's drawing library is not safe across threads: finalize the closed windows' fonts and
+        ' brushes now, while this thread waits, rather than beside the next test's drawing.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Environment.CurrentDirectory = Path.GetTempPath()
         Try
             Directory.Delete(Folder, True)
