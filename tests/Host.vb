@@ -86,6 +86,12 @@ Public Class Host
         Return File.ReadAllText(Path.Combine(Folder, "vzchat.txt")).Replace(vbCr, "").TrimEnd(ChrW(10)).Split(ChrW(10))
     End Function
 
+    ''' <summary>The chat's last lines.</summary>
+    Public Function LastChatLines(ByVal count As Integer) As String()
+        Dim said() As String = ChatLines()
+        Return said.Skip(said.Length - count).ToArray()
+    End Function
+
     ''' <summary>A points box's rows, one a line.</summary>
     Public Function Points(ByVal box As String) As String
         Return Ctl(Of RichTextBox)(box).Text.Replace(vbCr, "").Trim()
@@ -94,6 +100,13 @@ Public Class Host
     Public Function FileText(ByVal name As String) As String
         Return File.ReadAllText(Path.Combine(Folder, name))
     End Function
+
+    ''' <summary>Adds points by hand to the list in view, as the host does with Add.</summary>
+    Public Sub AddPoints(ByVal name As String, ByVal points As Integer)
+        Ctl(Of TextBox)("tb_pointsmanual").Text = name
+        Ctl(Of NumericUpDown)("NUD_manualadd").Value = points
+        Click("Button_addpoints")
+    End Sub
 
     ''' <summary>File > Start, with the countdown off unless a test sets it.</summary>
     Public Sub Start()

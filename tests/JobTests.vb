@@ -107,8 +107,7 @@ Public Class JobTests
             host.FirstDeal({"Alice", "Bob"}, RoyalPairAndNothing)
             host.Chat("ESP from Alice: i hold 1 0 1 0 1")
             host.Click("Button_CheckHolds")
-            Dim said() As String = host.ChatLines()
-            Assert.Equal({"Dealer: Checking everyone has sent in their Holds", "Dealer: Bob", "Dealer: Please Send in your holds now"}, said.Skip(said.Length - 3))
+            Assert.Equal({"Dealer: Checking everyone has sent in their Holds", "Dealer: Bob", "Dealer: Please Send in your holds now"}, host.LastChatLines(3))
             Assert.False(host.Ctl(Of Button)("Button_NextRound").Enabled)
 
             host.Menu("MI_ESPNoneHolders")
@@ -176,15 +175,13 @@ Public Class JobTests
         Using host As New Host()
             host.FirstDeal({"Alice", "Bob"}, RoyalPairAndNothing)
             host.Click("Button_AllGood")
-            Dim said() As String = host.ChatLines()
-            Assert.Equal({"Dealer: Listing All Good Deals's", "Dealer: Alice - Royal Pair", "Dealer:  ** End Of List ** "}, said.Skip(said.Length - 3))
+            Assert.Equal({"Dealer: Listing All Good Deals's", "Dealer: Alice - Royal Pair", "Dealer:  ** End Of List ** "}, host.LastChatLines(3))
 
             host.Menu("MI_SayAllSpins")
-            said = host.ChatLines()
-            Assert.Equal({"Dealer: Alice - Jack of Spades, Jack of Clubs, 3 of Spades, 5 of Clubs, 6 of Dimonds", "Dealer: Bob - 2 of Spades, 4 of Clubs, 7 of Dimonds, 9 of Hearts, 10 of Spades", "Dealer:  ** End Of List ** "}, said.Skip(said.Length - 3))
+            Assert.Equal({"Dealer: Alice - Jack of Spades, Jack of Clubs, 3 of Spades, 5 of Clubs, 6 of Dimonds", "Dealer: Bob - 2 of Spades, 4 of Clubs, 7 of Dimonds, 9 of Hearts, 10 of Spades", "Dealer:  ** End Of List ** "}, host.LastChatLines(3))
 
             host.Menu("MI_EveryonesGood")
-            said = host.ChatLines()
+            Dim said() As String = host.ChatLines()
             Assert.Equal("Dealer: Alice - Jack of Spades, Jack of Clubs, 3 of Spades, 5 of Clubs, 6 of Dimonds - (Royal Pair)", said(said.Length - 2))
         End Using
     End Sub
@@ -205,8 +202,7 @@ Public Class JobTests
             host.Menu("MI_SayGoodHand")
             Assert.Equal("Dealer: Alice 1st Deal is - Royal Pair", host.ChatLines().Last())
             host.Menu("MI_ReSendALL")
-            Dim said() As String = host.ChatLines()
-            Assert.Equal({"Dealer: Dealing your Cards..one moment please..", "ESP to Alice: FIRST:xxx11xxx24xxx03xxx18xxx32:xx2900x", "Dealer:  ** Redeal your cards now ** "}, said.Skip(said.Length - 3))
+            Assert.Equal({"Dealer: Dealing your Cards..one moment please..", "ESP to Alice: FIRST:xxx11xxx24xxx03xxx18xxx32:xx2900x", "Dealer:  ** Redeal your cards now ** "}, host.LastChatLines(3))
         End Using
     End Sub
 
@@ -234,11 +230,10 @@ Public Class JobTests
             Assert.Equal("Dealer: Dealer's Stingy Round - No winners this time", host.ChatLines().Last())
             PlayRoundOne(host)
             host.Click("Button_SayRoundPoints")
-            Dim said() As String = host.ChatLines()
-            Assert.Equal({"Dealer: Points For Round 1", "Dealer: Alice = 100", "Dealer: Bob = 50", "Dealer:  ++ End of Points ++ "}, said.Skip(said.Length - 4))
+            Assert.Equal({"Dealer: Points For Round 1", "Dealer: Alice = 100", "Dealer: Bob = 50", "Dealer:  ++ End of Points ++ "}, host.LastChatLines(4))
             host.Click("Button_GameTotal")
-            said = host.ChatLines()
-            Assert.Equal({"Dealer: Points For Today", "Dealer: Alice = 3000", "Dealer: Bob = 2950", "Dealer:  ++ End of Points ++ "}, said.Skip(said.Length - 4))
+            Dim said() As String = host.ChatLines()
+            Assert.Equal({"Dealer: Points For Today", "Dealer: Alice = 3000", "Dealer: Bob = 2950", "Dealer:  ++ End of Points ++ "}, host.LastChatLines(4))
             host.Click("Button_pointsday")
             Assert.False(host.Ctl(Of Button)("Button_pointsday").Enabled)
             Assert.Equal("Add to Month", host.Ctl(Of Button)("button_movepoints").Text)
@@ -250,13 +245,9 @@ Public Class JobTests
     <Fact>
     Public Sub PointsAreAddedAndChangedByHand()
         Using host As New Host()
-            host.Ctl(Of TextBox)("tb_pointsmanual").Text = "Carol"
-            host.Ctl(Of NumericUpDown)("NUD_manualadd").Value = 20
-            host.Click("Button_addpoints")
+            host.AddPoints("Carol", 20)
             Assert.Equal("Dealer: Carol Has been Manually added to this round with 20 Points", host.ChatLines().Last())
-            host.Ctl(Of TextBox)("tb_pointsmanual").Text = "Carol"
-            host.Ctl(Of NumericUpDown)("NUD_manualadd").Value = 5
-            host.Click("Button_addpoints")
+            host.AddPoints("Carol", 5)
             Assert.Equal("Dealer: This Rounds Points for Carol have been Manually Changed from 20 to 25", host.ChatLines().Last())
             Assert.Equal("Carol = 25", host.Points("rtb_pointsround"))
 
@@ -272,9 +263,7 @@ Public Class JobTests
     Public Sub MovingTheDayToTheMonthLogsItWeekByWeek()
         Using host As New Host()
             host.Click("Button_pointsday")
-            host.Ctl(Of TextBox)("tb_pointsmanual").Text = "Carol"
-            host.Ctl(Of NumericUpDown)("NUD_manualadd").Value = 30
-            host.Click("Button_addpoints")
+            host.AddPoints("Carol", 30)
             host.AnswerNextBox("Yes")
             host.Click("button_movepoints")
             Assert.Equal("Carol = 30", host.Points("rtb_pointsmonth"))
@@ -296,9 +285,7 @@ Public Class JobTests
             host.AnswerNextBox("Save", saved)
             host.Click("Button_savepoints")
             Assert.True(File.Exists(saved))
-            host.Ctl(Of TextBox)("tb_pointsmanual").Text = "Carol"
-            host.Ctl(Of NumericUpDown)("NUD_manualadd").Value = 20
-            host.Click("Button_addpoints")
+            host.AddPoints("Carol", 20)
             host.AnswerNextBox("Open", saved)
             host.Click("Button_Loadpoints")
             Assert.Equal("Alice = 100" & vbLf & "Bob = 50", host.Points("rtb_pointsround"))
@@ -312,11 +299,9 @@ Public Class JobTests
             PlayRoundOne(host)
             host.Click("Button_pointsday")
             host.Menu("MI_ListTopPlayers")
-            Dim said() As String = host.ChatLines()
-            Assert.Equal({"Dealer: The Top 3 Players for today are", "Dealer: Alice - 3000", "Dealer: Bob - 2950", "Dealer:  ** End of List ** "}, said.Skip(said.Length - 4))
+            Assert.Equal({"Dealer: The Top 3 Players for today are", "Dealer: Alice - 3000", "Dealer: Bob - 2950", "Dealer:  ** End of List ** "}, host.LastChatLines(4))
             host.Menu("MI_ListPlayersOnly")
-            said = host.ChatLines()
-            Assert.Equal({"Dealer: There are 2 Players on the list :-", "Dealer: Alice", "Dealer: Bob", "Dealer:  + End of List + "}, said.Skip(said.Length - 4))
+            Assert.Equal({"Dealer: There are 2 Players on the list :-", "Dealer: Alice", "Dealer: Bob", "Dealer:  + End of List + "}, host.LastChatLines(4))
         End Using
     End Sub
 
