@@ -147,6 +147,8 @@ Partial Public Class Form1
                         ' = 3 characters, giving "Bob".
                         name = CType(Mid(RTB_Temp.Text, j + 9, k - j - 9), String)
                         i = InStr(k, RTB_Temp.Text, Chr(10))
+                        ' A last line with no line feed after it runs to the end of the text.
+                        If i < 1 Then i = RTB_Temp.TextLength + 1
                         line = CType(Mid(RTB_Temp.Text, k + 2, i - k - 2), String)
                         ' The whole message must equal "register me!", ignoring case. Extra words
                         ' or trailing spaces do not register the player.
@@ -263,6 +265,7 @@ Partial Public Class Form1
                         End If
                         name = CType(Mid(RTB_Temp.Text, j + 9, k - j - 9), String) 'pick up name if it is an in world person
                         i = InStr(k, RTB_Temp.Text, Chr(10))
+                        If i < 1 Then i = RTB_Temp.TextLength + 1
                         line = CType(Mid(RTB_Temp.Text, k + 2, i - k - 2), String) 'pick up what they have sent
                         If line.Length = 16 Then
                             If LCase(Mid(line, 1, 7)) = "i hold " Then 'if length is 16 then it may be the first try of holds

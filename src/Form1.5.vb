@@ -444,9 +444,11 @@ Partial Public Class Form1
                     Endposition = placemark
 
                     ' Moves placemark to the last line feed before the announcement, where the
-                    ' host's chat line begins.
+                    ' host's chat line begins. With no line feed after the announcement, the end
+                    ' of the text stands in for one.
                     While Endposition < textposition
                         Endposition = InStr(placemark + 1, RTB_Temp.Text, vbLf)
+                        If Endposition = 0 Then Endposition = RTB_Temp.TextLength + 1
                         If (Endposition < textposition) Then
                             placemark = Endposition
                         End If

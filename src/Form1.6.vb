@@ -115,11 +115,13 @@ Partial Public Class Form1
                     'Now Grab the score (number)
                     startposition = InStr(position2, RTB_Temp.Text, vbLf)
                     ' The number text runs from just after ": " to the next vbLf. That vbLf also
-                    ' becomes the start of the search for the next ESP line.
+                    ' becomes the start of the search for the next ESP line. A last line with no
+                    ' vbLf after it runs to the end of the text, which ends the search.
+                    If startposition < 1 Then startposition = RTB_Temp.TextLength + 1
                     aas = Mid(RTB_Temp.Text, position2 + 2, startposition - position2 - 2)
-                    ' MakeNumber keeps only the digits, so "4x2" gives 42. With no digits it gives
-                    ' 0, which the range check rejects.
-                    Score = MakeNumber(aas)
+                    ' MakeNumber keeps only the digits, so "4x2" gives 42. With no digits, or with
+                    ' more than an Integer holds, Score is 0, which the range check rejects.
+                    If Not Integer.TryParse(MakeNumber(aas), Score) Then Score = 0
                     If Score > 0 And Score < 101 Then
                         ' There is one slot per sender, so a later ESP from the same name
                         ' overwrites the earlier one and the last message wins. A new sender takes

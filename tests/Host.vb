@@ -78,6 +78,11 @@ Public Class Host
         Next
     End Sub
 
+    ''' <summary>A player's message as the chat's last line, with no line feed after it yet.</summary>
+    Public Sub ChatWithoutLineFeed(ByVal line As String)
+        File.AppendAllText(Path.Combine(Folder, "vzchat.txt"), line)
+    End Sub
+
     ''' <summary>
     ''' The chat's lines. Under Mono the points boxes keep vbNewLine's carriage return, which the
     ''' points read aloud carry along; it is dropped here.

@@ -50,6 +50,9 @@ Public Class JobTests
             Assert.Contains("ESP to Alice: Registration Accepted", host.ChatLines())
             Assert.Contains("ESP to Bob: Registration Accepted", host.ChatLines())
             Assert.Equal("2", host.Ctl(Of StatusBar)("StatusBar1").Panels(1).Text)
+            host.ChatWithoutLineFeed("ESP from Carol: register me!")
+            host.Click("Button_GetRegs")
+            Assert.Equal({"Alice", "Bob", "Carol"}, (From row As ListViewItem In host.Rows() Select row.Text).ToArray())
         End Using
     End Sub
 
@@ -94,7 +97,7 @@ Public Class JobTests
             host.Click("Button_GetRegs")
             Assert.Equal("10101", host.Cell(0, 6))
             Assert.Equal("Left To Hold = 1", host.Ctl(Of Label)("Label_lefttohold").Text)
-            host.Chat("ESP from Bob: I HOLD 1 1 1 1 1")
+            host.ChatWithoutLineFeed("ESP from Bob: I HOLD 1 1 1 1 1")
             host.Click("Button_GetRegs")
             Assert.Equal("11111", host.Cell(1, 6))
             Assert.Equal("All Holds Are In!!", host.Ctl(Of Label)("Label_lefttohold").Text)

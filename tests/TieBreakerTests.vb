@@ -69,6 +69,10 @@ Public Class TieBreakerTests
             host.Click("Button_GetNumbers")
             Assert.Equal({"ESP to Alice: Your Pick has been change to 7", "ESP to Bob: Your Pick of 42 Has been Accepted"}, host.LastChatLines(2))
             Assert.Equal("Alice - 7" & vbLf & "Bob - 42", host.Points("RTB_TieBreaker"))
+            host.Chat("ESP from Carol: 12345678901")
+            host.ChatWithoutLineFeed("ESP from Dave: 55")
+            host.Click("Button_GetNumbers")
+            Assert.Equal("Alice - 7" & vbLf & "Bob - 42" & vbLf & "Dave - 55", host.Points("RTB_TieBreaker"))
         End Using
     End Sub
 End Class
