@@ -67,8 +67,9 @@ Partial Public Class Form1
                 ' toward ESPinterval rather than adding to it.
                 y = Now
 
-                ' The cell text is converted implicitly to Integer, so text that is not a number
-                ' throws here and stops the resend partway through the list.
+                ' The cell text is converted implicitly to Integer. A player with no cards is
+                ' skipped, as List Deals skips them.
+                If ListView1.Items(cnt1).SubItems(1).Text = "" Then Continue For
                 v = ListView1.Items(cnt1).SubItems(1).Text
                 w = ListView1.Items(cnt1).SubItems(2).Text
                 x1 = ListView1.Items(cnt1).SubItems(3).Text
@@ -149,6 +150,7 @@ Partial Public Class Form1
 
                 y = Now
 
+                If ListView1.Items(cnt1).SubItems(1).Text = "" Then Continue For
                 v = ListView1.Items(cnt1).SubItems(1).Text
                 w = ListView1.Items(cnt1).SubItems(2).Text
                 x1 = ListView1.Items(cnt1).SubItems(3).Text
