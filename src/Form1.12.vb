@@ -40,28 +40,28 @@ Partial Public Class Form1
 
             ' Or does not short-circuit, so each numbered prompt shows before its hand check is
             ' tested. Checks run from the highest hand down, and ElseIf reports only the first
-            ' match, so the order sets precedence.
-            If (FiveOfaKind(li_sorted) Or (MsgBox("1 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ' match, so the order sets precedence. Answering Yes to a prompt takes its hand.
+            If (FiveOfaKind(li_sorted) Or (MsgBox("1 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("5 of a Kind")
-            ElseIf (ScoreRoyalFlush(li_sorted) Or (MsgBox("2 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreRoyalFlush(li_sorted) Or (MsgBox("2 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("Royal Flush")
-            ElseIf (ScoreStraightFlush(li_sorted) Or (MsgBox("3 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreStraightFlush(li_sorted) Or (MsgBox("3 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("Straight Flush")
-            ElseIf (ScoreFourofaKind(li_sorted) Or (MsgBox("4 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreFourofaKind(li_sorted) Or (MsgBox("4 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("4 of a Kind")
-            ElseIf (ScoreFullHouse(li_sorted) Or (MsgBox("5 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreFullHouse(li_sorted) Or (MsgBox("5 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("Full House")
-            ElseIf (ScoreFlush(li_sorted) Or (MsgBox("6 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreFlush(li_sorted) Or (MsgBox("6 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("Flush")
-            ElseIf (ScoreStraight(li_sorted) Or (MsgBox("7 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreStraight(li_sorted) Or (MsgBox("7 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("Straight")
-            ElseIf (ScoreThreeofaKind(li_sorted) Or (MsgBox("8 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreThreeofaKind(li_sorted) Or (MsgBox("8 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("3 of a Kind")
-            ElseIf (ScoreTwoPairs(li_sorted) Or (MsgBox("9 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreTwoPairs(li_sorted) Or (MsgBox("9 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("Two Pairs")
-            ElseIf (ScoreRoyalPair(li_sorted) Or (MsgBox("10 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreRoyalPair(li_sorted) Or (MsgBox("10 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 MsgBox("Royal Pair")
-            ElseIf (ScoreAnyPair(li_sorted) Or (MsgBox("11 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Ok)) Then
+            ElseIf (ScoreAnyPair(li_sorted) Or (MsgBox("11 - " & li_sorted.GetValue(0).ToString & "'" & li_sorted.GetValue(1).ToString & "'" & li_sorted.GetValue(2).ToString & "'" & li_sorted.GetValue(3).ToString & "'" & li_sorted.GetValue(4).ToString, MsgBoxStyle.YesNo) = MsgBoxResult.Yes)) Then
                 ' A pair only counts as Low Pair when NUD_Winnings9 is above zero; otherwise the
                 ' method ends with no message, not even No Win.
                 If Me.NUD_Winnings9.Value > 0 Then
