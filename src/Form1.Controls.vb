@@ -72,4 +72,57 @@ Partial Class Form1
     Friend WithEvents Label43 As System.Windows.Forms.Label
     Friend WithEvents CM_OverRideCheck As System.Windows.Forms.ContextMenu
     Friend WithEvents MI_OverRideCheck As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ESPNoneHolders As System.Windows.Forms.MenuItem
+    Friend WithEvents CM_ListBox As System.Windows.Forms.ContextMenu
+    Friend WithEvents MI_DeletePlayer As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem5 As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ReSendRolls As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ESPReqHolds As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_SayPlayerSpins As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ReSendALL As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ESPSpinText As System.Windows.Forms.MenuItem
+    Friend WithEvents CB_AlwaysOnTop As System.Windows.Forms.CheckBox
+    Friend WithEvents MI_ListPlayersOnly As System.Windows.Forms.MenuItem
+    Friend WithEvents CM_SayAllSpins As System.Windows.Forms.ContextMenu
+    Friend WithEvents MI_SayAllSpins As System.Windows.Forms.MenuItem
+    Friend WithEvents CH_Reel4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CH_Reel5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents NUD_Winnings0 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings5 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings7 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings8 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings6 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Winnings9 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LB_Temp As System.Windows.Forms.ListBox
+    Friend WithEvents Label_Reel4 As System.Windows.Forms.Label
+    Friend WithEvents Label_Reel5 As System.Windows.Forms.Label
+    Friend WithEvents GoodSpin As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents NUD_Winnings10 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents SBP_GoodHands As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents SBP_GoodHandsAmount As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents MI_About As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem8 As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ViewBasic As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ViewNormal As System.Windows.Forms.MenuItem
+    Friend WithEvents GB_NormalSize As System.Windows.Forms.GroupBox
+    Friend WithEvents GB_BasicSize As System.Windows.Forms.GroupBox
+    Friend WithEvents Label_lefttohold As System.Windows.Forms.Label
+    Friend WithEvents Button_SayRoundPoints As System.Windows.Forms.Button
+    Friend WithEvents Button_GameTotal As System.Windows.Forms.Button
+    Friend WithEvents Label_GoodHands As System.Windows.Forms.Label
+    Friend WithEvents MI_EveryonesGood As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_SayGoodHand As System.Windows.Forms.MenuItem
+    Friend WithEvents MI_ReturnScore As System.Windows.Forms.MenuItem
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents NUD_ChanceOfJoker As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NUD_Countdown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CountdownTimer As System.Windows.Forms.Timer
 End Class
