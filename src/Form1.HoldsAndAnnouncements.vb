@@ -391,12 +391,12 @@ Partial Public Class Form1
         Dim SpeakThis As String
         i = 0
         ChooseArray = 0
-        p = Now
+        ListTopStart = Now
         ' Index 1 of both arrays holds today's standings and index 2 this month's. Basic view or a
         ' disabled daily-points button selects the daily list.
         If MI_ViewBasic.Checked = True Or Button_pointsday.Enabled = False Then
             ' The form stays disabled for the whole readout. Each wait below spins on the UI
-            ' thread until interval milliseconds have passed since p.
+            ' thread until interval milliseconds have passed since ListTopStart.
             Me.Enabled = False
             ChooseArray = 1
             SpeakThis = "The Top " & NUD_ListTopPlayers.Value.ToString & " Players for today are"
@@ -408,13 +408,13 @@ Partial Public Class Form1
             DapiSpeak(SpeakThis, 5000)
         End If
 
-        aq = Now
-        elapsedTime = aq.Subtract(p)
-        ' p is taken before DapiSpeak is called, so whatever time that call takes counts toward
-        ' the interval.
+        ListTopNow = Now
+        elapsedTime = ListTopNow.Subtract(ListTopStart)
+        ' ListTopStart is taken before DapiSpeak is called, so whatever time that call takes counts
+        ' toward the interval.
         Do While elapsedTime.TotalMilliseconds < interval
-            aq = Now
-            elapsedTime = aq.Subtract(p)
+            ListTopNow = Now
+            elapsedTime = ListTopNow.Subtract(ListTopStart)
         Loop
 
         Dim j As Integer
@@ -423,14 +423,14 @@ Partial Public Class Form1
             ' Empty slots are skipped and do not count toward the limit, so the loop may walk the
             ' whole array to find enough names.
             If TBArray(ChooseArray).GetValue(j) <> Nothing Then
-                p = Now
+                ListTopStart = Now
                 SpeakThis = TBArray(ChooseArray).GetValue(j).ToString & " - " & TBArray2(ChooseArray).GetValue(j).ToString
                 DapiSpeak(SpeakThis, 5000)
-                aq = Now
-                elapsedTime = aq.Subtract(p)
+                ListTopNow = Now
+                elapsedTime = ListTopNow.Subtract(ListTopStart)
                 Do While elapsedTime.TotalMilliseconds < interval
-                    aq = Now
-                    elapsedTime = aq.Subtract(p)
+                    ListTopNow = Now
+                    elapsedTime = ListTopNow.Subtract(ListTopStart)
                 Loop
                 i = i + 1
             End If
@@ -460,9 +460,9 @@ Partial Public Class Form1
 
     Private Function AskForRegs(ByVal NewRound As Boolean)
         ' If a new round is starting, say that, otherwise say "we are at round x of y"
-        q = Now
-        ' Each announcement is followed by a wait of interval milliseconds, counted from q, which
-        ' is set just before it is spoken.
+        AskForRegsStart = Now
+        ' Each announcement is followed by a wait of interval milliseconds, counted from
+        ' AskForRegsStart, which is set just before it is spoken.
         Dim elapsedTime2 As TimeSpan
         Dim SpeakThis As String
         If NewRound = True Then
@@ -472,33 +472,33 @@ Partial Public Class Form1
             SpeakThis = "We are currently at round " & RoundNumber.ToString & " of " & NUD_NumberOfRounds.Value.ToString
             DapiSpeak(SpeakThis, 5000)
         End If
-        ar = Now
-        elapsedTime2 = ar.Subtract(q)
+        AskForRegsNow = Now
+        elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Do While elapsedTime2.TotalMilliseconds < interval
-            ar = Now
-            elapsedTime2 = ar.Subtract(q)
+            AskForRegsNow = Now
+            elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Loop
-        q = Now
+        AskForRegsStart = Now
         SpeakThis = "Your dealer is " & hostname.ToString
         DapiSpeak(SpeakThis, 5000)
-        ar = Now
-        elapsedTime2 = ar.Subtract(q)
+        AskForRegsNow = Now
+        elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Do While elapsedTime2.TotalMilliseconds < interval
-            ar = Now
-            elapsedTime2 = ar.Subtract(q)
+            AskForRegsNow = Now
+            elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Loop
-        q = Now
+        AskForRegsStart = Now
         ' Credits drop by the activation cost for each round already played. With a start credit
         ' of 100, a cost of 10 and round 3, this says 80.
         SpeakThis = "The pokermachine is programmed for free games! Click 'Free Game' to activate your Free-Game-Mode! Amount of credits you get: " & (NUD_StartCredit.Value - NUD_ActivationCost.Value * (RoundNumber - 1)).ToString
         DapiSpeak(SpeakThis, 5000)
-        ar = Now
-        elapsedTime2 = ar.Subtract(q)
+        AskForRegsNow = Now
+        elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Do While elapsedTime2.TotalMilliseconds < interval
-            ar = Now
-            elapsedTime2 = ar.Subtract(q)
+            AskForRegsNow = Now
+            elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Loop
-        q = Now
+        AskForRegsStart = Now
         If NUD_ChanceOfJoker.Value > 0 Then
             SpeakThis = "Joker Card is Active"
             DapiSpeak(SpeakThis, 5000)
@@ -506,32 +506,32 @@ Partial Public Class Form1
             SpeakThis = "No Joker in pack"
             DapiSpeak(SpeakThis, 5000)
         End If
-        ar = Now
-        elapsedTime2 = ar.Subtract(q)
+        AskForRegsNow = Now
+        elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Do While elapsedTime2.TotalMilliseconds < interval
-            ar = Now
-            elapsedTime2 = ar.Subtract(q)
+            AskForRegsNow = Now
+            elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Loop
         ' A close round below the current round, including 0, announces nothing.
         If NUD_CloseAtRound.Value = RoundNumber Then
-            q = Now
+            AskForRegsStart = Now
             SpeakThis = "!! Reg's will close this round !!"
             DapiSpeak(SpeakThis, 5000)
-            ar = Now
-            elapsedTime2 = ar.Subtract(q)
+            AskForRegsNow = Now
+            elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
             Do While elapsedTime2.TotalMilliseconds < interval
-                ar = Now
-                elapsedTime2 = ar.Subtract(q)
+                AskForRegsNow = Now
+                elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
             Loop
         ElseIf NUD_CloseAtRound.Value > RoundNumber Then
-            q = Now
+            AskForRegsStart = Now
             SpeakThis = "Reg's will close at round " & NUD_CloseAtRound.Value.ToString
             DapiSpeak(SpeakThis, 5000)
-            ar = Now
-            elapsedTime2 = ar.Subtract(q)
+            AskForRegsNow = Now
+            elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
             Do While elapsedTime2.TotalMilliseconds < interval
-                ar = Now
-                elapsedTime2 = ar.Subtract(q)
+                AskForRegsNow = Now
+                elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
             Loop
         End If
     End Function

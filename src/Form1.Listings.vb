@@ -1,16 +1,16 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private y As DateTime
-    Private z As DateTime
-    Private aa As DateTime
-    Private ab As DateTime
-    Private ac As DateTime
-    Private ba As DateTime
-    Private bb As DateTime
-    Private bc As DateTime
-    Private bd As DateTime
-    Private be As DateTime
+    Private ReSendStart As DateTime
+    Private GoodDealsStart As DateTime
+    Private EveryonesGoodStart As DateTime
+    Private ListPlayersStart As DateTime
+    Private AllSpinsStart As DateTime
+    Private ReSendNow As DateTime
+    Private GoodDealsNow As DateTime
+    Private EveryonesGoodNow As DateTime
+    Private ListPlayersNow As DateTime
+    Private AllSpinsNow As DateTime
 
     Private Sub MI_ESPSpinText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ESPSpinText.Click
 
@@ -63,9 +63,9 @@ Partial Public Class Form1
 
                 playername = ListView1.Items(cnt1).SubItems(0).Text
 
-                ' y is stamped before the message is built and sent, so the sending time counts
-                ' toward ESPinterval rather than adding to it.
-                y = Now
+                ' ReSendStart is stamped before the message is built and sent, so the sending time
+                ' counts toward ESPinterval rather than adding to it.
+                ReSendStart = Now
 
                 ' The cell text is converted implicitly to Integer. A player with no cards is
                 ' skipped, as List Deals skips them.
@@ -121,12 +121,12 @@ Partial Public Class Form1
 
                 DapiESP(playername, sayit, 5000)
 
-                ba = Now
-                ts = ba.Subtract(y)
+                ReSendNow = Now
+                ts = ReSendNow.Subtract(ReSendStart)
                 'to slow the sending of data down
                 Do While ts.TotalMilliseconds < ESPinterval
-                    ba = Now
-                    ts = ba.Subtract(y)
+                    ReSendNow = Now
+                    ts = ReSendNow.Subtract(ReSendStart)
                 Loop
             Next
 
@@ -148,7 +148,7 @@ Partial Public Class Form1
 
                 playername = ListView1.Items(cnt1).SubItems(0).Text
 
-                y = Now
+                ReSendStart = Now
 
                 If ListView1.Items(cnt1).SubItems(1).Text = "" Then Continue For
                 v = ListView1.Items(cnt1).SubItems(1).Text
@@ -195,12 +195,12 @@ Partial Public Class Form1
 
                 DapiESP(playername, sayit, 5000)
 
-                ba = Now
-                ts = ba.Subtract(y)
+                ReSendNow = Now
+                ts = ReSendNow.Subtract(ReSendStart)
                 'to slow the sending of data down
                 Do While ts.TotalMilliseconds < ESPinterval
-                    ba = Now
-                    ts = ba.Subtract(y)
+                    ReSendNow = Now
+                    ts = ReSendNow.Subtract(ReSendStart)
                 Loop
             Next
 
@@ -218,7 +218,7 @@ Partial Public Class Form1
 
         Me.Enabled = False
         Dim nonelisted As Boolean = True
-        z = Now
+        GoodDealsStart = Now
         Dim lang As String
         Dim ts As TimeSpan
         Dim i As Integer
@@ -227,12 +227,12 @@ Partial Public Class Form1
 
         DapiSpeak(lang, 5000)
 
-        bb = Now
-        ts = bb.Subtract(z)
+        GoodDealsNow = Now
+        ts = GoodDealsNow.Subtract(GoodDealsStart)
         'for a simple delay
         Do While ts.TotalMilliseconds < interval
-            bb = Now
-            ts = bb.Subtract(z)
+            GoodDealsNow = Now
+            ts = GoodDealsNow.Subtract(GoodDealsStart)
         Loop
 
         For i = 0 To (ListView1.Items.Count - 1)
@@ -243,16 +243,16 @@ Partial Public Class Form1
                 nonelisted = False
                 ' The start time is reset for each player, so every line gets its own full
                 ' interval before the next one.
-                z = Now
+                GoodDealsStart = Now
                 lang = ListView1.Items(i).SubItems(0).Text & " - " & ListView1.Items(i).SubItems(7).Text.ToString
                 DapiSpeak(lang, 5000)
 
-                bb = Now
-                ts = bb.Subtract(z)
+                GoodDealsNow = Now
+                ts = GoodDealsNow.Subtract(GoodDealsStart)
                 'for a simple delay
                 Do While ts.TotalMilliseconds < interval
-                    bb = Now
-                    ts = bb.Subtract(z)
+                    GoodDealsNow = Now
+                    ts = GoodDealsNow.Subtract(GoodDealsStart)
                 Loop
 
             End If
@@ -277,7 +277,7 @@ Partial Public Class Form1
 
         Me.Enabled = False
         Dim nonelisted As Boolean = True
-        aa = Now
+        EveryonesGoodStart = Now
         Dim lang As String
         Dim ts As TimeSpan
         Dim i As Integer
@@ -286,19 +286,19 @@ Partial Public Class Form1
 
         DapiSpeak(lang, 5000)
 
-        bc = Now
-        ts = bc.Subtract(aa)
+        EveryonesGoodNow = Now
+        ts = EveryonesGoodNow.Subtract(EveryonesGoodStart)
         'for a simple delay
         Do While ts.TotalMilliseconds < interval
-            bc = Now
-            ts = bc.Subtract(aa)
+            EveryonesGoodNow = Now
+            ts = EveryonesGoodNow.Subtract(EveryonesGoodStart)
         Loop
 
         For i = 0 To (ListView1.Items.Count - 1)
             If ListView1.Items(i).SubItems(7).Text <> "" Then
 
                 nonelisted = False
-                aa = Now
+                EveryonesGoodStart = Now
 
                 ' Same listing as the good-deals button, but each line also reads the five cards
                 ' before the hand name.
@@ -310,12 +310,12 @@ Partial Public Class Form1
 
                 DapiSpeak(lang, 5000)
 
-                bc = Now
-                ts = bc.Subtract(aa)
+                EveryonesGoodNow = Now
+                ts = EveryonesGoodNow.Subtract(EveryonesGoodStart)
                 'for a simple delay
                 Do While ts.TotalMilliseconds < interval
-                    bc = Now
-                    ts = bc.Subtract(aa)
+                    EveryonesGoodNow = Now
+                    ts = EveryonesGoodNow.Subtract(EveryonesGoodStart)
                 Loop
 
             End If
@@ -346,7 +346,7 @@ Partial Public Class Form1
         'List players
 
         Me.Enabled = False
-        ab = Now
+        ListPlayersStart = Now
         Dim lvsi As ListViewItem.ListViewSubItem
         Dim i As Integer
         Dim ts As TimeSpan
@@ -365,28 +365,28 @@ Partial Public Class Form1
             DapiSpeak(lang, 5000)
         End If
 
-        bd = Now
-        ts = bd.Subtract(ab)
+        ListPlayersNow = Now
+        ts = ListPlayersNow.Subtract(ListPlayersStart)
         'for a simple delay
         Do While ts.TotalMilliseconds < interval
-            bd = Now
-            ts = bd.Subtract(ab)
+            ListPlayersNow = Now
+            ts = ListPlayersNow.Subtract(ListPlayersStart)
         Loop
 
         For i = 0 To (ListView1.Items.Count - 1)
-            ab = Now
+            ListPlayersStart = Now
             lvsi = ListView1.Items(i).SubItems(0)
             lang = lvsi.Text
 
             DapiSpeak(lang, 5000)
             lvsi.Text = lang
 
-            bd = Now
-            ts = bd.Subtract(ab)
+            ListPlayersNow = Now
+            ts = ListPlayersNow.Subtract(ListPlayersStart)
             'for a simple delay
             Do While ts.TotalMilliseconds < interval
-                bd = Now
-                ts = bd.Subtract(ab)
+                ListPlayersNow = Now
+                ts = ListPlayersNow.Subtract(ListPlayersStart)
             Loop
 
         Next
@@ -407,7 +407,7 @@ Partial Public Class Form1
 
         If ListView1.Items.Count > 0 Then
 
-            ac = Now
+            AllSpinsStart = Now
             Dim i As Integer
             Dim lang As String
             Dim ts As TimeSpan
@@ -416,11 +416,11 @@ Partial Public Class Form1
 
             DapiSpeak(lang, 5000)
 
-            be = Now
-            ts = be.Subtract(ac)
+            AllSpinsNow = Now
+            ts = AllSpinsNow.Subtract(AllSpinsStart)
             Do While ts.TotalMilliseconds < interval
-                be = Now
-                ts = be.Subtract(ac)
+                AllSpinsNow = Now
+                ts = AllSpinsNow.Subtract(AllSpinsStart)
             Loop
 
             For i = 0 To (ListView1.Items.Count - 1)
@@ -429,7 +429,7 @@ Partial Public Class Form1
                 ' in the listing.
                 If ListView1.Items(i).SubItems(1).Text <> "" Then
 
-                    ac = Now
+                    AllSpinsStart = Now
 
                     lang = ListView1.Items(i).SubItems(0).Text + " - " + Returnitem(ListView1.Items(i).SubItems(1).Text) + ", " + _
                    Returnitem(ListView1.Items(i).SubItems(2).Text) + ", " + _
@@ -439,12 +439,12 @@ Partial Public Class Form1
 
                     DapiSpeak(lang, 5000)
 
-                    be = Now
-                    ts = be.Subtract(ac)
+                    AllSpinsNow = Now
+                    ts = AllSpinsNow.Subtract(AllSpinsStart)
 
                     Do While ts.TotalMilliseconds < interval
-                        be = Now
-                        ts = be.Subtract(ac)
+                        AllSpinsNow = Now
+                        ts = AllSpinsNow.Subtract(AllSpinsStart)
                     Loop
 
                 End If

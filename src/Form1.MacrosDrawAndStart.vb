@@ -34,7 +34,7 @@ Partial Public Class Form1
                         If last - first > 0 Then
                             Dim Difference As TimeSpan
 
-                            f = Date.Now
+                            MacroLineStart = Date.Now
                             ' When the checkbox is ticked and TextBox3 holds a name, each line
                             ' goes as ESP to that name instead of being said aloud.
                             If CheckBox1.Checked = True And TextBox3.TextLength >= 1 Then
@@ -44,22 +44,22 @@ Partial Public Class Form1
                             End If
 
                             'make sure the spoken text is completely spoken before going on again
-                            ag = Date.Now
-                            Difference = ag.Subtract(f)
+                            MacroLineNow = Date.Now
+                            Difference = MacroLineNow.Subtract(MacroLineStart)
 
                             ' The wait counts from just before the speak call, so the chosen
                             ' interval is the minimum gap between line starts.
                             While Difference.TotalMilliseconds < interval
 
-                                ag = Date.Now
-                                Difference = ag.Subtract(f)
+                                MacroLineNow = Date.Now
+                                Difference = MacroLineNow.Subtract(MacroLineStart)
 
                             End While
 
                         End If
                     ElseIf Mid(Macro, first, 1) <> vbLf Then
                         ' Reached only for a last line with no trailing line feed.
-                        f = Date.Now
+                        MacroLineStart = Date.Now
                         If CheckBox1.Checked = True And TextBox3.TextLength >= 1 Then
                             DapiESP(TextBox3.Text, Mid(Macro, first), 60000)
                         Else
@@ -70,13 +70,13 @@ Partial Public Class Form1
 
 
                         'make sure the spoken text is completely spoken before going on again
-                        ag = Date.Now
-                        Difference = ag.Subtract(f)
+                        MacroLineNow = Date.Now
+                        Difference = MacroLineNow.Subtract(MacroLineStart)
 
                         While Difference.TotalMilliseconds < interval
 
-                            ag = Date.Now
-                            Difference = ag.Subtract(f)
+                            MacroLineNow = Date.Now
+                            Difference = MacroLineNow.Subtract(MacroLineStart)
 
                         End While
 
@@ -271,19 +271,19 @@ Partial Public Class Form1
                 ' Answering No leaves FoundLoc at 0, so nothing is drawn.
                 If MsgBox("All current Players have been called" & vbLf & "Do you wish to Reset ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-                    g = Date.Now
+                    DrawStart = Date.Now
                     Array.Clear(AlreadyWon, 0, AlreadyWon.Length)
                     DapiSpeak("Everyone Called, Resetting List", 5000)
                     FoundLoc = 1
 
                     'make sure the spoken text is completely spoken before going on again
-                    ah = Date.Now
-                    Difference = ah.Subtract(g)
+                    DrawNow = Date.Now
+                    Difference = DrawNow.Subtract(DrawStart)
 
                     While Difference.TotalMilliseconds < interval
 
-                        ah = Date.Now
-                        Difference = ah.Subtract(g)
+                        DrawNow = Date.Now
+                        Difference = DrawNow.Subtract(DrawStart)
 
                     End While
                 End If
@@ -291,7 +291,7 @@ Partial Public Class Form1
 
 
             If FoundLoc = 1 Then
-                g = Date.Now
+                DrawStart = Date.Now
                 DapiSpeak("Drawing a Player at Random...", 5000)
                 'Set random number
                 RandomNumber = r.Next(1, 10000)
@@ -315,13 +315,13 @@ Partial Public Class Form1
                 End While
 
                 'make sure the spoken text is completely spoken before going on again
-                ah = Date.Now
-                Difference = ah.Subtract(g)
+                DrawNow = Date.Now
+                Difference = DrawNow.Subtract(DrawStart)
 
                 While Difference.TotalMilliseconds < interval
 
-                    ah = Date.Now
-                    Difference = ah.Subtract(g)
+                    DrawNow = Date.Now
+                    Difference = DrawNow.Subtract(DrawStart)
 
                 End While
 
@@ -364,41 +364,41 @@ Partial Public Class Form1
         tries = 0
         Beginstring = " * PokerSlots Hoster by Marlowe " & version_no & " * "
 
-        h = Date.Now
+        AnnounceStart = Date.Now
         DapiSpeak(Beginstring, 5000)
 
         'make sure the spoken text is completely spoken before going on again
-        ai = Date.Now
-        Difference = ai.Subtract(h)
+        AnnounceNow = Date.Now
+        Difference = AnnounceNow.Subtract(AnnounceStart)
 
         ' These two pauses are fixed at 250 ms and one second, not the chosen delay.
         While Difference.TotalMilliseconds < 250
 
-            ai = Date.Now
-            Difference = ai.Subtract(h)
+            AnnounceNow = Date.Now
+            Difference = AnnounceNow.Subtract(AnnounceStart)
 
         End While
 
 
-        h = Date.Now
+        AnnounceStart = Date.Now
         DapiSpeak("To download the Card or Hoster, please goto http://www.cardhost.example", 5000)
 
 
         'make sure the spoken text is completely spoken before going on again
 
-        ai = Date.Now
-        Difference = ai.Subtract(h)
+        AnnounceNow = Date.Now
+        Difference = AnnounceNow.Subtract(AnnounceStart)
 
         While Difference.TotalSeconds < 1
 
-            ai = Date.Now
-            Difference = ai.Subtract(h)
+            AnnounceNow = Date.Now
+            Difference = AnnounceNow.Subtract(AnnounceStart)
 
         End While
 
-        h = Date.Now
-        ai = Date.Now
-        Difference = ai.Subtract(h)
+        AnnounceStart = Date.Now
+        AnnounceNow = Date.Now
+        Difference = AnnounceNow.Subtract(AnnounceStart)
         ' The chat is only read while hostname is still "Unknown", so a name found by an earlier
         ' start is reused without reading. Retries run for at most ten seconds. tries = 1 marks
         ' failure from a timeout or VZones closing.
@@ -416,8 +416,8 @@ Partial Public Class Form1
                 Else
                     RTB_Temp.Text = DapiGetText(CStr(myString), Len(myString), 5000)
                 End If
-                ai = Date.Now
-                Difference = ai.Subtract(h)
+                AnnounceNow = Date.Now
+                Difference = AnnounceNow.Subtract(AnnounceStart)
                 If Difference.TotalSeconds > 10 Then
                     tries = 1
                 End If
@@ -465,8 +465,8 @@ Partial Public Class Form1
 
 
             End If
-            ai = Date.Now
-            Difference = ai.Subtract(h)
+            AnnounceNow = Date.Now
+            Difference = AnnounceNow.Subtract(AnnounceStart)
         End While
 
         If tries = 0 And hostname <> "Unknown" Then

@@ -2,11 +2,16 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Timestamps for pacing speech: a and ad time the round reading, b and ae the day reading, c
-    ''' and af the month reading, and d stamps each week-by-week entry.
+    ''' Timestamps for pacing speech: each Start is taken before a line is said, and its Now is read
+    ''' again until the delay has passed. RoundPoints times the round reading, DayPoints the day
+    ''' reading, MonthPoints the month reading, and WeekByWeekAdded stamps each week-by-week entry.
     ''' </summary>
-    Dim a, b, c, d, n, r, s, ad, ae, af As DateTime
-    Dim f, g, h, i, j, k, l, m, o, p, q, u, w, ag, ah, ai, aj, ak, al, am, an, ao, ap, aq, ar, aw, ay, az As DateTime
+    Dim RoundPointsStart, DayPointsStart, MonthPointsStart, WeekByWeekAdded, PickReminderStart, ClosedRegsStart, FirstSpinStart As DateTime
+    Dim RoundPointsNow, DayPointsNow, MonthPointsNow As DateTime
+    Dim MacroLineStart, DrawStart, AnnounceStart, NewTieStart, PickReplyStart, HostPickStart, WhoCanStart As DateTime
+    Dim NeedsToAnswerStart, AutoFillStart, ListTopStart, AskForRegsStart, RegAcceptedStart, CheckHoldsStart As DateTime
+    Dim MacroLineNow, DrawNow, AnnounceNow, NewTieNow, PickReplyNow, HostPickNow, WhoCanNow, NeedsToAnswerNow As DateTime
+    Dim PickReminderNow, AutoFillNow, ListTopNow, AskForRegsNow, RegAcceptedNow, CheckHoldsNow, HoldsReminderNow As DateTime
 
 #Region "Manual Adding of Points"
 
@@ -296,31 +301,31 @@ Partial Public Class Form1
             If rtb_pointsround.TextLength < 4 Then
                 DapiSpeak(TB_NoWinners.Text, 5000)
             Else
-                a = Now
+                RoundPointsStart = Now
                 Dim roundtext As String = "Points For Round " + RoundNumber.ToString
                 DapiSpeak(roundtext, 5000)
-                ad = Now
+                RoundPointsNow = Now
                 ' This busy-wait counts from before DapiSpeak, so time spent in the call counts
                 ' toward the gap.
-                Dim ts As TimeSpan = ad.Subtract(a)
+                Dim ts As TimeSpan = RoundPointsNow.Subtract(RoundPointsStart)
                 While ts.TotalMilliseconds < interval
-                    ad = Now
-                    ts = ad.Subtract(a)
+                    RoundPointsNow = Now
+                    ts = RoundPointsNow.Subtract(RoundPointsStart)
                 End While
                 ' Every line, the last included, must end in vbLf. Example: for "Bob 5" LF "Al 3"
                 ' LF, i=1 finds the LF at 6 and speaks "Bob 5". Then i=7 finds 11 and speaks "Al
                 ' 3". Then i=12 is not below 11, so the loop stops. If the last LF is missing,
                 ' InStr returns 0 and Mid gets a negative length.
                 While i < (rtb_pointsround.TextLength)
-                    a = Now
+                    RoundPointsStart = Now
                     marky = InStr(CInt(i), rtb_pointsround.Text, vbLf, vbBinaryCompare)
                     myarrpoints = Mid(rtb_pointsround.Text, CInt(i), CInt(marky - i))
                     DapiSpeak(myarrpoints, 5000)
-                    ad = Now
-                    ts = ad.Subtract(a)
+                    RoundPointsNow = Now
+                    ts = RoundPointsNow.Subtract(RoundPointsStart)
                     While ts.TotalMilliseconds < interval
-                        ad = Now
-                        ts = ad.Subtract(a)
+                        RoundPointsNow = Now
+                        ts = RoundPointsNow.Subtract(RoundPointsStart)
                     End While
                     i = marky + 1
                 End While
@@ -342,25 +347,25 @@ Partial Public Class Form1
             Else
                 ' Tie-breaking becomes available only after the day list has been read out.
                 Button_TieBreaker.Enabled = True
-                b = Now
+                DayPointsStart = Now
                 Dim daytext As String = "Points For Today"
                 DapiSpeak(daytext, 5000)
-                ae = Now
-                Dim ts As TimeSpan = ae.Subtract(b)
+                DayPointsNow = Now
+                Dim ts As TimeSpan = DayPointsNow.Subtract(DayPointsStart)
                 While ts.TotalMilliseconds < interval
-                    ae = Now
-                    ts = ae.Subtract(b)
+                    DayPointsNow = Now
+                    ts = DayPointsNow.Subtract(DayPointsStart)
                 End While
                 While i < (rtb_pointsday.TextLength)
-                    b = Now
+                    DayPointsStart = Now
                     marky = InStr(CInt(i), rtb_pointsday.Text, vbLf, vbBinaryCompare)
                     myarrpoints = Mid(rtb_pointsday.Text, CInt(i), CInt(marky - i))
                     DapiSpeak(myarrpoints, 5000)
-                    ae = Now
-                    ts = ae.Subtract(b)
+                    DayPointsNow = Now
+                    ts = DayPointsNow.Subtract(DayPointsStart)
                     While ts.TotalMilliseconds < interval
-                        ae = Now
-                        ts = ae.Subtract(b)
+                        DayPointsNow = Now
+                        ts = DayPointsNow.Subtract(DayPointsStart)
                     End While
                     i = marky + 1
                 End While
@@ -380,25 +385,25 @@ Partial Public Class Form1
             If rtb_pointsmonth.TextLength < 4 Then
                 MsgBox("Error, No Points to Say")
             Else
-                c = Now
+                MonthPointsStart = Now
                 Dim monthtext As String = "Total Points for this Month"
                 DapiSpeak(monthtext, 5000)
-                af = Now
-                Dim ts As TimeSpan = af.Subtract(c)
+                MonthPointsNow = Now
+                Dim ts As TimeSpan = MonthPointsNow.Subtract(MonthPointsStart)
                 While ts.TotalMilliseconds < interval
-                    af = Now
-                    ts = af.Subtract(c)
+                    MonthPointsNow = Now
+                    ts = MonthPointsNow.Subtract(MonthPointsStart)
                 End While
                 While i < (rtb_pointsmonth.TextLength)
-                    c = Now
+                    MonthPointsStart = Now
                     marky = InStr(CInt(i), rtb_pointsmonth.Text, vbLf, vbBinaryCompare)
                     myarrpoints = Mid(rtb_pointsmonth.Text, CInt(i), CInt(marky - i))
                     DapiSpeak(myarrpoints, 5000)
-                    af = Now
-                    ts = af.Subtract(c)
+                    MonthPointsNow = Now
+                    ts = MonthPointsNow.Subtract(MonthPointsStart)
                     While ts.TotalMilliseconds < interval
-                        af = Now
-                        ts = af.Subtract(c)
+                        MonthPointsNow = Now
+                        ts = MonthPointsNow.Subtract(MonthPointsStart)
                     End While
                     i = marky + 1
                 End While
@@ -518,10 +523,10 @@ Partial Public Class Form1
             ' The log is written only when the day list has 4 or more characters, matching the
             ' empty test used when reading aloud.
             If rtb_pointsday.TextLength > 3 Then
-                d = Now
+                WeekByWeekAdded = Now
                 RTB_weekbyweek.AppendText("=========Week by Week Points============")
                 RTB_weekbyweek.AppendText(vbNewLine)
-                RTB_weekbyweek.AppendText("====== Added on " & d & " ======")
+                RTB_weekbyweek.AppendText("====== Added on " & WeekByWeekAdded & " ======")
                 RTB_weekbyweek.AppendText(vbNewLine)
                 ' Must run before the day arrays are cleared and re-sorted, because it copies the
                 ' day list as currently shown.

@@ -185,17 +185,17 @@ Partial Public Class Form1
                                 myarrday.SetValue(name, Index)
                                 myarrday2.SetValue(points, Index)
 
-                                u = Now
+                                RegAcceptedStart = Now
                                 DapiESP(name, "Registration Accepted", 5000)
-                                aw = Now
-                                elapsed = aw.Subtract(u)
+                                RegAcceptedNow = Now
+                                elapsed = RegAcceptedNow.Subtract(RegAcceptedStart)
                                 ' Busy-waits until interval milliseconds have passed since just
                                 ' before the ESP. The time the call took counts toward the wait.
                                 ' This paces outgoing messages, but the form does not respond
                                 ' while it waits.
                                 While elapsed.TotalMilliseconds < interval
-                                    aw = Now
-                                    elapsed = aw.Subtract(u)
+                                    RegAcceptedNow = Now
+                                    elapsed = RegAcceptedNow.Subtract(RegAcceptedStart)
                                 End While
                             End If
                         End If
@@ -324,29 +324,29 @@ Partial Public Class Form1
         ' named.
         GetHolds()
 
-        w = Now
+        CheckHoldsStart = Now
         DapiSpeak("Checking everyone has sent in their Holds", 5000)
-        ay = Now
-        elapsed = ay.Subtract(w)
+        CheckHoldsNow = Now
+        elapsed = CheckHoldsNow.Subtract(CheckHoldsStart)
         ' The same pause as after each registration, so the announcement and each name go out at
         ' least interval milliseconds apart.
         While elapsed.TotalMilliseconds < interval
-            ay = Now
-            elapsed = ay.Subtract(w)
+            CheckHoldsNow = Now
+            elapsed = CheckHoldsNow.Subtract(CheckHoldsStart)
         End While
         For i = 0 To ListView1.Items.Count - 1
             If ListView1.Items(i).SubItems(6).Text = "" Then
                 ok = False
-                w = Now
+                CheckHoldsStart = Now
                 Dim index As System.Windows.Forms.ListViewItem.ListViewSubItem = ListView1.Items.Item(i).SubItems(0)
                 Dim name As String = CType(index.Text, String)
                 DapiSpeak(name, 5000)
                 index.Text = name
-                ay = Now
-                elapsed = ay.Subtract(w)
+                CheckHoldsNow = Now
+                elapsed = CheckHoldsNow.Subtract(CheckHoldsStart)
                 While elapsed.TotalMilliseconds < interval
-                    ay = Now
-                    elapsed = ay.Subtract(w)
+                    CheckHoldsNow = Now
+                    elapsed = CheckHoldsNow.Subtract(CheckHoldsStart)
                 End While
             End If
         Next
@@ -392,16 +392,16 @@ Partial Public Class Form1
         For i = 0 To ListView1.Items.Count - 1
             If ListView1.Items(i).SubItems(6).Text = "" Then
                 ok = False
-                x = Now
+                HoldsReminderStart = Now
                 Dim index As System.Windows.Forms.ListViewItem.ListViewSubItem = ListView1.Items.Item(i).SubItems(0)
                 Dim Name As String = CType(index.Text, String)
                 DapiESP(Name, "I have not yet received your Holds, Please send them in now", 5000)
                 index.Text = Name
-                az = Now
-                elapsed = az.Subtract(x)
+                HoldsReminderNow = Now
+                elapsed = HoldsReminderNow.Subtract(HoldsReminderStart)
                 While elapsed.TotalMilliseconds < interval
-                    az = Now
-                    elapsed = az.Subtract(x)
+                    HoldsReminderNow = Now
+                    elapsed = HoldsReminderNow.Subtract(HoldsReminderStart)
                 End While
             End If
         Next

@@ -1,8 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private savedTime As DateTime
-
     ''' <summary>
     ''' Scores the first selected row's five cards and shows the best matching hand.
     ''' </summary>

@@ -1,11 +1,11 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private t As DateTime
-    Private x As DateTime
-    Private at As DateTime
-    Private au As DateTime
-    Private av As DateTime
+    Private SecondSpinStart As DateTime
+    Private HoldsReminderStart As DateTime
+    Private ClosedRegsNow As DateTime
+    Private FirstSpinNow As DateTime
+    Private SecondSpinNow As DateTime
 
 #Region " Windows Form Designer generated code "
 
@@ -71,15 +71,15 @@ Partial Public Class Form1
 
         If RoundNumber > NUD_CloseAtRound.Value And NUD_CloseAtRound.Value > 0 Then
 
-            r = Now()
+            ClosedRegsStart = Now()
             DapiSpeak("Starting round " & RoundNumber.ToString & " of " & NUD_NumberOfRounds.Value.ToString, 5000)
-            at = Now()
-            ts = at.Subtract(r)
-            ' Blocks the UI thread until interval ms have passed since r, to space out chat
-            ' messages.
+            ClosedRegsNow = Now()
+            ts = ClosedRegsNow.Subtract(ClosedRegsStart)
+            ' Blocks the UI thread until interval ms have passed since ClosedRegsStart, to space out
+            ' chat messages.
             Do While ts.TotalMilliseconds < interval
-                at = Now()
-                ts = at.Subtract(r)
+                ClosedRegsNow = Now()
+                ts = ClosedRegsNow.Subtract(ClosedRegsStart)
             Loop
             DapiSpeak("Sorry regs are closed for the Hour", 5000)
 
@@ -207,7 +207,7 @@ Partial Public Class Form1
 
         Dim ts As TimeSpan
 
-        s = Now()
+        FirstSpinStart = Now()
 
 
         ' The payout list varies in length. PayOuts(10) goes first only when ChanceOfJoker is
@@ -232,16 +232,16 @@ Partial Public Class Form1
 
         DapiSpeak(myString, 5000)
 
-        ' s is taken before the speak call, so interval is the minimum gap between the starts of
-        ' two messages.
-        au = Now()
-        ts = au.Subtract(s)
+        ' FirstSpinStart is taken before the speak call, so interval is the minimum gap between the
+        ' starts of two messages.
+        FirstSpinNow = Now()
+        ts = FirstSpinNow.Subtract(FirstSpinStart)
         Do While ts.TotalMilliseconds < interval
-            au = Now()
-            ts = au.Subtract(s)
+            FirstSpinNow = Now()
+            ts = FirstSpinNow.Subtract(FirstSpinStart)
         Loop
 
-        s = Now()
+        FirstSpinStart = Now()
 
         DapiSpeak("Dealing your Cards..one moment please..", 5000)
 
@@ -412,16 +412,16 @@ Partial Public Class Form1
         RunBackup()
         ReSort_Points()
 
-        au = Now()
-        ts = au.Subtract(s)
+        FirstSpinNow = Now()
+        ts = FirstSpinNow.Subtract(FirstSpinStart)
         Do While ts.TotalMilliseconds < interval
-            au = Now()
-            ts = au.Subtract(s)
+            FirstSpinNow = Now()
+            ts = FirstSpinNow.Subtract(FirstSpinStart)
         Loop
 
         For loopcount = 0 To ListView1.Items.Count - 1
 
-            s = Now()
+            FirstSpinStart = Now()
 
             UserID = ListView1.Items(loopcount).SubItems(0).Text
             oldCredit = CInt(ListView1.Items(loopcount).SubItems(1).Text)
@@ -468,13 +468,13 @@ Partial Public Class Form1
 
             DapiESP(UserID, "FIRST:xxx" & firstspink1.ToString & "xxx" & firstspink2.ToString & "xxx" & firstspink3.ToString & "xxx" & firstspink4.ToString & "xxx" & firstspink5.ToString & ":xx" & oldCredit.ToString & "x", 5000)
 
-            au = Now()
-            ts = au.Subtract(s)
+            FirstSpinNow = Now()
+            ts = FirstSpinNow.Subtract(FirstSpinStart)
             ' Waits ESPinterval between private messages, measured from the start of each player's
             ' message.
             Do While ts.TotalMilliseconds < ESPinterval
-                au = Now()
-                ts = au.Subtract(s)
+                FirstSpinNow = Now()
+                ts = FirstSpinNow.Subtract(FirstSpinStart)
             Loop
 
         Next
@@ -516,7 +516,7 @@ Partial Public Class Form1
         Dim loopcount As Integer
         Dim loopcount2 As Integer
 
-        t = Now()
+        SecondSpinStart = Now()
 
         DapiSpeak(" ** Dealing Last Cards ** ", 5000)
 
@@ -697,11 +697,11 @@ Partial Public Class Form1
         roundtoday2()
         ReSort_Points()
 
-        av = Now()
-        ts = av.Subtract(t)
+        SecondSpinNow = Now()
+        ts = SecondSpinNow.Subtract(SecondSpinStart)
         Do While ts.TotalMilliseconds < interval
-            av = Now()
-            ts = av.Subtract(t)
+            SecondSpinNow = Now()
+            ts = SecondSpinNow.Subtract(SecondSpinStart)
         Loop
 
 
@@ -709,7 +709,7 @@ Partial Public Class Form1
 
         For loopcount = 0 To ListView1.Items.Count - 1
 
-            t = Now()
+            SecondSpinStart = Now()
 
             Dim UserID As String = ListView1.Items(loopcount).SubItems(0).Text
             Dim oldCredit As Integer = CInt(ListView1.Items(loopcount).SubItems(1).Text)
@@ -760,11 +760,11 @@ Partial Public Class Form1
             ' positions.
             DapiESP(UserID, "FINAL:xxx" & firstspink1.ToString & "xxx" & firstspink2.ToString & "xxx" & firstspink3.ToString & "xxx" & firstspink4.ToString & "xxx" & firstspink5.ToString & ":xx" & oldCredit.ToString & "x", 5000)
 
-            av = Now()
-            ts = av.Subtract(t)
+            SecondSpinNow = Now()
+            ts = SecondSpinNow.Subtract(SecondSpinStart)
             Do While ts.TotalMilliseconds < ESPinterval
-                av = Now()
-                ts = av.Subtract(t)
+                SecondSpinNow = Now()
+                ts = SecondSpinNow.Subtract(SecondSpinStart)
             Loop
 
         Next

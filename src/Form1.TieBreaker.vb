@@ -45,13 +45,13 @@ Partial Public Class Form1
         Array.Clear(RoundNames, 0, RoundNames.Length)
         Array.Clear(RoundPick, 0, RoundPick.Length)
         RTB_TieBreaker.Clear()
-        i = Now
+        NewTieStart = Now
         DapiSpeak("Starting New TieBreaker", 5000)
-        aj = Now
+        NewTieNow = Now
         ' This busy-waits on the UI thread until interval ms have passed since the call, spacing
         ' out chat messages. The form does not respond meanwhile.
-        Do Until aj.Subtract(i).TotalMilliseconds >= interval
-            aj = Now
+        Do Until NewTieNow.Subtract(NewTieStart).TotalMilliseconds >= interval
+            NewTieNow = Now
         Loop
         Button_GetNumbers.Enabled = True
         GB_TieBreaker.Enabled = True
@@ -62,11 +62,11 @@ Partial Public Class Form1
         CheckedListBox1.Enabled = False
         ' Passing 1 skips "End Of List", because the number prompt follows straight after.
         Call WhoCan(1)
-        i = Now
+        NewTieStart = Now
         DapiSpeak("Please ESP " & hostname & " a Number from 1 to 100 now", 5000)
-        aj = Now
-        Do Until aj.Subtract(i).TotalMilliseconds >= interval
-            aj = Now
+        NewTieNow = Now
+        Do Until NewTieNow.Subtract(NewTieStart).TotalMilliseconds >= interval
+            NewTieNow = Now
         Loop
     End Sub
 
@@ -159,7 +159,7 @@ Partial Public Class Form1
                         If position > -1 Then
                             'They are giving us an update
                             If GetTextPick.GetValue(startposition) <> RoundPick.GetValue(position) Then
-                                j = Now
+                                PickReplyStart = Now
                                 If Array.IndexOf(RoundPick, GetTextPick.GetValue(startposition)) > -1 Then
                                     TB_Temp.Text = RoundPick.GetValue(position)
                                     DapiESP(round, "Your New Pick of " & RTB_Temp.Text & " Has Already been sent in, Your Number is still " & TB_Temp.Text, 5000)
@@ -167,13 +167,13 @@ Partial Public Class Form1
                                     RoundPick.SetValue(GetTextPick.GetValue(startposition), position)
                                     DapiESP(round, "Your Pick has been change to " & RTB_Temp.Text, 5000)
                                 End If
-                                ak = Now
-                                Do Until ak.Subtract(j).TotalMilliseconds >= interval
-                                    ak = Now
+                                PickReplyNow = Now
+                                Do Until PickReplyNow.Subtract(PickReplyStart).TotalMilliseconds >= interval
+                                    PickReplyNow = Now
                                 Loop
                             End If
                         Else
-                            j = Now
+                            PickReplyStart = Now
                             'Check it is not a duplicate
                             If Array.IndexOf(RoundPick, GetTextPick.GetValue(startposition)) > -1 Then
                                 DapiESP(round, "Your Pick of " & RTB_Temp.Text & " Has Already been sent in, Please pick again", 5000)
@@ -185,9 +185,9 @@ Partial Public Class Form1
                                 RoundNames.SetValue(round, position)
                                 DapiESP(round, "Your Pick of " & RTB_Temp.Text & " Has been Accepted", 5000)
                             End If
-                            ak = Now
-                            Do Until ak.Subtract(j).TotalMilliseconds >= interval
-                                ak = Now
+                            PickReplyNow = Now
+                            Do Until PickReplyNow.Subtract(PickReplyStart).TotalMilliseconds >= interval
+                                PickReplyNow = Now
                             Loop
                         End If
                     End If
@@ -243,11 +243,11 @@ Partial Public Class Form1
         ' The upper bound is exclusive, so the host number is 1 to 100.
         hostrnd = randObj.Next(1, 101)
         TB_Temp.Text = hostrnd
-        k = Now
+        HostPickStart = Now
         DapiSpeak("The Host picks " & TB_Temp.Text, 5000)
-        al = Now
-        Do Until al.Subtract(k).TotalMilliseconds >= interval
-            al = Now
+        HostPickNow = Now
+        Do Until HostPickNow.Subtract(HostPickStart).TotalMilliseconds >= interval
+            HostPickNow = Now
         Loop
         For aa = 0 To RoundNames.Length - 1
             If RoundNames.GetValue(aa) <> Nothing Then
@@ -267,24 +267,24 @@ Partial Public Class Form1
                 bb = Array.IndexOf(RoundNames, GetText.GetValue(aa))
                 TB_Temp.Text = RoundPick.GetValue(bb)
                 RTB_Temp.Text = GetTextPick.GetValue(aa)
-                k = Now
+                HostPickStart = Now
                 ' A distance of 0 means the pick matched the host's number.
                 If GetTextPick.GetValue(aa) = 0 Then
                     DapiSpeak(GetText.GetValue(aa) + " Got it Spot On WTG !!", 5000)
                 Else
                     DapiSpeak(GetText.GetValue(aa) + " Was '" + RTB_Temp.Text + "' Away, with a guess of " + TB_Temp.Text, 5000)
                 End If
-                al = Now
-                Do Until al.Subtract(k).TotalMilliseconds >= interval
-                    al = Now
+                HostPickNow = Now
+                Do Until HostPickNow.Subtract(HostPickStart).TotalMilliseconds >= interval
+                    HostPickNow = Now
                 Loop
             End If
         Next
-        k = Now
+        HostPickStart = Now
         DapiSpeak(" ++ End of List ++ ", 5000)
-        al = Now
-        Do Until al.Subtract(k).TotalMilliseconds >= interval
-            al = Now
+        HostPickNow = Now
+        Do Until HostPickNow.Subtract(HostPickStart).TotalMilliseconds >= interval
+            HostPickNow = Now
         Loop
         GB_TieBreaker.Enabled = True
     End Sub
@@ -307,37 +307,37 @@ Partial Public Class Form1
         GB_TieBreaker.Enabled = False
         Dim iloop As Integer
         If CheckedListBox1.CheckedItems.Count > 0 Then
-            l = Now
+            WhoCanStart = Now
             DapiSpeak("Only The Following People May Answer", 5000)
-            am = Now
-            Do Until am.Subtract(l).TotalMilliseconds >= interval
-                am = Now
+            WhoCanNow = Now
+            Do Until WhoCanNow.Subtract(WhoCanStart).TotalMilliseconds >= interval
+                WhoCanNow = Now
             Loop
             Do Until iloop >= CheckedListBox1.Items.Count
                 If CheckedListBox1.GetItemCheckState(iloop) = CheckState.Checked Then
-                    l = Now
+                    WhoCanStart = Now
                     DapiSpeak(ReturnAvieName(CheckedListBox1.Items.Item(iloop)), 5000)
-                    am = Now
-                    Do Until am.Subtract(l).TotalMilliseconds >= interval
-                        am = Now
+                    WhoCanNow = Now
+                    Do Until WhoCanNow.Subtract(WhoCanStart).TotalMilliseconds >= interval
+                        WhoCanNow = Now
                     Loop
                 End If
                 iloop = iloop + 1
             Loop
-            l = Now
+            WhoCanStart = Now
             If EndList = 0 Then
                 DapiSpeak(" ++ End Of List ++ ", 5000)
             End If
-            am = Now
-            Do Until am.Subtract(l).TotalMilliseconds >= interval
-                am = Now
+            WhoCanNow = Now
+            Do Until WhoCanNow.Subtract(WhoCanStart).TotalMilliseconds >= interval
+                WhoCanNow = Now
             Loop
         Else
-            l = Now
+            WhoCanStart = Now
             DapiSpeak("Everyone May Answer", 5000)
-            am = Now
-            Do Until am.Subtract(l).TotalMilliseconds >= interval
-                am = Now
+            WhoCanNow = Now
+            Do Until WhoCanNow.Subtract(WhoCanStart).TotalMilliseconds >= interval
+                WhoCanNow = Now
             Loop
         End If
         GB_TieBreaker.Enabled = True
@@ -350,11 +350,11 @@ Partial Public Class Form1
         Dim iloop As Integer
         Dim needsmore As Integer
         If CheckedListBox1.CheckedItems.Count > 0 Then
-            m = Now
+            NeedsToAnswerStart = Now
             DapiSpeak("Checking Who Still needs to Send in a Number", 5000)
-            an = Now
-            Do Until an.Subtract(m).TotalMilliseconds >= interval
-                an = Now
+            NeedsToAnswerNow = Now
+            Do Until NeedsToAnswerNow.Subtract(NeedsToAnswerStart).TotalMilliseconds >= interval
+                NeedsToAnswerNow = Now
             Loop
             Do Until iloop >= CheckedListBox1.Items.Count
                 If CheckedListBox1.GetItemCheckState(iloop) = CheckState.Checked Then
@@ -362,25 +362,25 @@ Partial Public Class Form1
                     ' counts as not answered.
                     If Array.IndexOf(RoundNames, ReturnAvieName(CheckedListBox1.Items.Item(iloop))) = -1 Then
                         needsmore = 1
-                        m = Now
+                        NeedsToAnswerStart = Now
                         DapiSpeak(ReturnAvieName(CheckedListBox1.Items.Item(iloop)), 5000)
-                        an = Now
-                        Do Until an.Subtract(m).TotalMilliseconds >= interval
-                            an = Now
+                        NeedsToAnswerNow = Now
+                        Do Until NeedsToAnswerNow.Subtract(NeedsToAnswerStart).TotalMilliseconds >= interval
+                            NeedsToAnswerNow = Now
                         Loop
                     End If
                 End If
                 iloop = iloop + 1
             Loop
-            m = Now
+            NeedsToAnswerStart = Now
             If needsmore > 0 Then
                 DapiSpeak(" ++ End Of List ++ ", 5000)
             Else
                 DapiSpeak("Everyone has Sent in a Number", 5000)
             End If
-            an = Now
-            Do Until an.Subtract(m).TotalMilliseconds >= interval
-                an = Now
+            NeedsToAnswerNow = Now
+            Do Until NeedsToAnswerNow.Subtract(NeedsToAnswerStart).TotalMilliseconds >= interval
+                NeedsToAnswerNow = Now
             Loop
         Else
             MsgBox("No Selected Avatars - Everyone can answer")
@@ -414,11 +414,11 @@ Partial Public Class Form1
                 If CheckedListBox1.GetItemCheckState(iloop) = CheckState.Checked Then
                     If Array.IndexOf(RoundNames, ReturnAvieName(CheckedListBox1.Items.Item(iloop))) = -1 Then
                         needsmore = 1
-                        n = Now
+                        PickReminderStart = Now
                         DapiESP(ReturnAvieName(CheckedListBox1.Items.Item(iloop)), "TieBreaker - Please ESP me a Number between 1 & 100", 5000)
-                        ao = Now
-                        Do Until ao.Subtract(n).TotalMilliseconds >= interval
-                            ao = Now
+                        PickReminderNow = Now
+                        Do Until PickReminderNow.Subtract(PickReminderStart).TotalMilliseconds >= interval
+                            PickReminderNow = Now
                         Loop
                     End If
                 End If
@@ -453,37 +453,37 @@ Partial Public Class Form1
         Dim avie As String
 
         If CheckedListBox1.CheckedItems.Count > 0 Then
-            o = Now
+            AutoFillStart = Now
             DapiSpeak("Checking Who Hasn't Sent in a Number & AutoGenerating", 5000)
-            ap = Now
-            Do Until ap.Subtract(o).TotalMilliseconds >= interval
-                ap = Now
+            AutoFillNow = Now
+            Do Until AutoFillNow.Subtract(AutoFillStart).TotalMilliseconds >= interval
+                AutoFillNow = Now
             Loop
             Do Until iloop >= CheckedListBox1.Items.Count
                 If CheckedListBox1.GetItemCheckState(iloop) = CheckState.Checked Then
                     avie = ReturnAvieName(CheckedListBox1.Items.Item(iloop))
                     If Array.IndexOf(RoundNames, avie) = -1 Then
                         needsmore = 1
-                        o = Now
+                        AutoFillStart = Now
                         Call AutoGenPic(avie)
                         DapiSpeak(avie & " Has not answered and a Number has been randomly picked for them", 5000)
-                        ap = Now
-                        Do Until ap.Subtract(o).TotalMilliseconds >= interval
-                            ap = Now
+                        AutoFillNow = Now
+                        Do Until AutoFillNow.Subtract(AutoFillStart).TotalMilliseconds >= interval
+                            AutoFillNow = Now
                         Loop
                     End If
                 End If
                 iloop = iloop + 1
             Loop
-            o = Now
+            AutoFillStart = Now
             If needsmore > 0 Then
                 DapiSpeak(" ++ End Of List ++ ", 5000)
             Else
                 DapiSpeak("Everyone has Already Sent in a Number", 5000)
             End If
-            ap = Now
-            Do Until ap.Subtract(o).TotalMilliseconds >= interval
-                ap = Now
+            AutoFillNow = Now
+            Do Until AutoFillNow.Subtract(AutoFillStart).TotalMilliseconds >= interval
+                AutoFillNow = Now
             Loop
         Else
             MsgBox("No Selected Avatars - Everyone can answer")
