@@ -173,7 +173,7 @@ Partial Public Class Form1
             GetRegs()
         End If
 
-        Dim ASDouble As Integer
+        Dim DayIndex As Integer
 
         Dim UserID As String
         ' randObj.Next(AdjustedChance, 53) returns a value from AdjustedChance to 52, and anything
@@ -185,23 +185,24 @@ Partial Public Class Form1
         Dim count As Integer = 0
         Dim total As Integer
 
-        Dim newCredit As Integer
-        Dim oldCredit As Integer
+        Dim Credit As Integer
         Dim deal As Integer
-        Dim SomeVariable As Integer
+        Dim Slot As Integer
 
         Dim loopcount As Integer
         Dim loopcount2 As Integer
 
+        Dim Card1 As Integer
+        Dim Card2 As Integer
         Dim Card3 As Integer
         Dim Card4 As Integer
         Dim Card5 As Integer
 
-        Dim firstspink1 As String
-        Dim firstspink2 As String
-        Dim firstspink3 As String
-        Dim firstspink4 As String
-        Dim firstspink5 As String
+        Dim Card1Text As String
+        Dim Card2Text As String
+        Dim Card3Text As String
+        Dim Card4Text As String
+        Dim Card5Text As String
 
         Dim Mydealarray(4) As Integer
 
@@ -220,9 +221,9 @@ Partial Public Class Form1
             myString = myString & PayOuts(10).Value.ToString & ":"
         End If
 
-        For SomeVariable = 0 To 8
-            myString = myString & PayOuts(SomeVariable).Value.ToString & ":"
-        Next SomeVariable
+        For Slot = 0 To 8
+            myString = myString & PayOuts(Slot).Value.ToString & ":"
+        Next Slot
 
         If PayOuts(9).Value > 0 Then
             myString = myString & PayOuts(9).Value.ToString & ":"
@@ -250,25 +251,25 @@ Partial Public Class Form1
             UserID = ListView1.Items(loopcount).SubItems(0).Text
             ' myarrday holds user IDs and myarrday2 holds the credit at the same index. Both
             ' arrays must be grown and written together.
-            ASDouble = Array.IndexOf(myarrday, UserID)
+            DayIndex = Array.IndexOf(myarrday, UserID)
 
-            If ASDouble > -1 Then
-                oldCredit = CInt(myarrday2.GetValue(ASDouble))
-                oldCredit = oldCredit - NUD_ActivationCost.Value
-                myarrday2.SetValue(oldCredit, ASDouble)
+            If DayIndex > -1 Then
+                Credit = CInt(myarrday2.GetValue(DayIndex))
+                Credit = Credit - NUD_ActivationCost.Value
+                myarrday2.SetValue(Credit, DayIndex)
             Else
-                SomeVariable = Array.IndexOf(myarrday, Nothing)
-                If SomeVariable = -1 Then
+                Slot = Array.IndexOf(myarrday, Nothing)
+                If Slot = -1 Then
                     ' ReDim takes an upper bound, so this adds six slots to each array.
                     ReDim Preserve myarrday(myarrday.Length + 5)
                     ReDim Preserve myarrday2(myarrday2.Length + 5)
-                    SomeVariable = Array.IndexOf(myarrday, Nothing)
+                    Slot = Array.IndexOf(myarrday, Nothing)
                 End If
                 ' A player not seen before is charged as if they had played every round so far,
                 ' this one included. For example, start 1000, cost 10 and round 3 give 970.
-                oldCredit = NUD_StartCredit.Value - (NUD_ActivationCost.Value * RoundNumber)
-                myarrday.SetValue(UserID, SomeVariable)
-                myarrday2.SetValue(oldCredit, SomeVariable)
+                Credit = NUD_StartCredit.Value - (NUD_ActivationCost.Value * RoundNumber)
+                myarrday.SetValue(UserID, Slot)
+                myarrday2.SetValue(Credit, Slot)
             End If
 
 
@@ -297,9 +298,8 @@ Partial Public Class Form1
 
             Next loopcount2
 
-            ' oldCredit and newCredit hold the first two cards here, not credits.
-            oldCredit = CInt(ListView1.Items(loopcount).SubItems(1).Text)
-            newCredit = CInt(ListView1.Items(loopcount).SubItems(2).Text)
+            Card1 = CInt(ListView1.Items(loopcount).SubItems(1).Text)
+            Card2 = CInt(ListView1.Items(loopcount).SubItems(2).Text)
             Card3 = CInt(ListView1.Items(loopcount).SubItems(3).Text)
             Card4 = CInt(ListView1.Items(loopcount).SubItems(4).Text)
             Card5 = CInt(ListView1.Items(loopcount).SubItems(5).Text)
@@ -307,8 +307,8 @@ Partial Public Class Form1
             total = 0
 
 
-            Mydealarray(0) = oldCredit
-            Mydealarray(1) = newCredit
+            Mydealarray(0) = Card1
+            Mydealarray(1) = Card2
             Mydealarray(2) = Card3
             Mydealarray(3) = Card4
             Mydealarray(4) = Card5
@@ -424,49 +424,49 @@ Partial Public Class Form1
             FirstSpinStart = Now()
 
             UserID = ListView1.Items(loopcount).SubItems(0).Text
-            oldCredit = CInt(ListView1.Items(loopcount).SubItems(1).Text)
-            newCredit = CInt(ListView1.Items(loopcount).SubItems(2).Text)
+            Card1 = CInt(ListView1.Items(loopcount).SubItems(1).Text)
+            Card2 = CInt(ListView1.Items(loopcount).SubItems(2).Text)
             Card3 = CInt(ListView1.Items(loopcount).SubItems(3).Text)
             Card4 = CInt(ListView1.Items(loopcount).SubItems(4).Text)
             Card5 = CInt(ListView1.Items(loopcount).SubItems(5).Text)
 
             ' Cards are sent as two digits, so 7 becomes "07" and 0 becomes "00", while the credit
             ' is not padded. For example: FIRST:xxx07xxx18xxx23xxx31xxx44:xx970x.
-            If oldCredit < 10 Then
-                firstspink1 = "0" & oldCredit.ToString
+            If Card1 < 10 Then
+                Card1Text = "0" & Card1.ToString
             Else
-                firstspink1 = oldCredit
+                Card1Text = Card1
             End If
 
-            If newCredit < 10 Then
-                firstspink2 = "0" & newCredit.ToString
+            If Card2 < 10 Then
+                Card2Text = "0" & Card2.ToString
             Else
-                firstspink2 = newCredit
+                Card2Text = Card2
             End If
 
             If Card3 < 10 Then
-                firstspink3 = "0" & Card3.ToString
+                Card3Text = "0" & Card3.ToString
             Else
-                firstspink3 = Card3
+                Card3Text = Card3
             End If
 
             If Card4 < 10 Then
-                firstspink4 = "0" & Card4.ToString
+                Card4Text = "0" & Card4.ToString
             Else
-                firstspink4 = Card4
+                Card4Text = Card4
             End If
 
             If Card5 < 10 Then
-                firstspink5 = "0" & Card5.ToString
+                Card5Text = "0" & Card5.ToString
             Else
-                firstspink5 = Card5
+                Card5Text = Card5
             End If
 
             ' The first loop added every listed user to myarrday, so this lookup finds them.
-            SomeVariable = Array.IndexOf(myarrday, UserID)
-            oldCredit = CInt(myarrday2.GetValue(SomeVariable))
+            Slot = Array.IndexOf(myarrday, UserID)
+            Credit = CInt(myarrday2.GetValue(Slot))
 
-            DapiESP(UserID, "FIRST:xxx" & firstspink1.ToString & "xxx" & firstspink2.ToString & "xxx" & firstspink3.ToString & "xxx" & firstspink4.ToString & "xxx" & firstspink5.ToString & ":xx" & oldCredit.ToString & "x", 5000)
+            DapiESP(UserID, "FIRST:xxx" & Card1Text & "xxx" & Card2Text & "xxx" & Card3Text & "xxx" & Card4Text & "xxx" & Card5Text & ":xx" & Credit.ToString & "x", 5000)
 
             FirstSpinNow = Now()
             ts = FirstSpinNow.Subtract(FirstSpinStart)
@@ -512,7 +512,7 @@ Partial Public Class Form1
         Dim count As Integer = 0
 
         Dim ts As TimeSpan
-        Dim SomeVariable As Integer
+        Dim Slot As Integer
         Dim loopcount As Integer
         Dim loopcount2 As Integer
 
@@ -573,21 +573,21 @@ Partial Public Class Form1
             Next
 
 
-            Dim oldCredit As Integer = CInt(ListView1.Items(loopcount).SubItems(1).Text)
-            Dim newCredit As Integer = CInt(ListView1.Items(loopcount).SubItems(2).Text)
-            Dim deal As Integer = CInt(ListView1.Items(loopcount).SubItems(3).Text)
-            Dim deal2 As Integer = CInt(ListView1.Items(loopcount).SubItems(4).Text)
-            Dim deal3 As Integer = CInt(ListView1.Items(loopcount).SubItems(5).Text)
+            Dim Card1 As Integer = CInt(ListView1.Items(loopcount).SubItems(1).Text)
+            Dim Card2 As Integer = CInt(ListView1.Items(loopcount).SubItems(2).Text)
+            Dim Card3 As Integer = CInt(ListView1.Items(loopcount).SubItems(3).Text)
+            Dim Card4 As Integer = CInt(ListView1.Items(loopcount).SubItems(4).Text)
+            Dim Card5 As Integer = CInt(ListView1.Items(loopcount).SubItems(5).Text)
             Dim total As Integer = 0
 
 
             Dim Mydealarray(4) As Integer
 
-            Mydealarray.SetValue(oldCredit, 0)
-            Mydealarray.SetValue(newCredit, 1)
-            Mydealarray.SetValue(deal, 2)
-            Mydealarray.SetValue(deal2, 3)
-            Mydealarray.SetValue(deal3, 4)
+            Mydealarray.SetValue(Card1, 0)
+            Mydealarray.SetValue(Card2, 1)
+            Mydealarray.SetValue(Card3, 2)
+            Mydealarray.SetValue(Card4, 3)
+            Mydealarray.SetValue(Card5, 4)
             Array.Sort(Mydealarray)
 
             If FiveOfaKind(Mydealarray) = True Then
@@ -672,15 +672,15 @@ Partial Public Class Form1
 
                 ' myarround holds winner IDs and myarround2 the amount at the same index. The
                 ' first Nothing slot is free, and both arrays grow by six slots when none is left.
-                SomeVariable = Array.IndexOf(myarround, Nothing)
-                If SomeVariable = -1 Then
+                Slot = Array.IndexOf(myarround, Nothing)
+                If Slot = -1 Then
                     ReDim Preserve myarround(myarround.Length + 5)
                     ReDim Preserve myarround2(myarround2.Length + 5)
-                    SomeVariable = Array.IndexOf(myarround, Nothing)
+                    Slot = Array.IndexOf(myarround, Nothing)
                 End If
 
-                myarround.SetValue(ListView1.Items(loopcount).SubItems(0).Text, SomeVariable)
-                myarround2.SetValue(total, SomeVariable)
+                myarround.SetValue(ListView1.Items(loopcount).SubItems(0).Text, Slot)
+                myarround2.SetValue(total, Slot)
             Else
                 ListView1.Items(loopcount).SubItems(7).Text = ""
 
@@ -712,53 +712,53 @@ Partial Public Class Form1
             SecondSpinStart = Now()
 
             Dim UserID As String = ListView1.Items(loopcount).SubItems(0).Text
-            Dim oldCredit As Integer = CInt(ListView1.Items(loopcount).SubItems(1).Text)
-            Dim newCredit As Integer = CInt(ListView1.Items(loopcount).SubItems(2).Text)
-            Dim deal As Integer = CInt(ListView1.Items(loopcount).SubItems(3).Text)
-            Dim deal2 As Integer = CInt(ListView1.Items(loopcount).SubItems(4).Text)
-            Dim deal3 As Integer = CInt(ListView1.Items(loopcount).SubItems(5).Text)
-            Dim firstspink1 As String
-            Dim firstspink2 As String
-            Dim firstspink3 As String
-            Dim firstspink4 As String
-            Dim firstspink5 As String
+            Dim Card1 As Integer = CInt(ListView1.Items(loopcount).SubItems(1).Text)
+            Dim Card2 As Integer = CInt(ListView1.Items(loopcount).SubItems(2).Text)
+            Dim Card3 As Integer = CInt(ListView1.Items(loopcount).SubItems(3).Text)
+            Dim Card4 As Integer = CInt(ListView1.Items(loopcount).SubItems(4).Text)
+            Dim Card5 As Integer = CInt(ListView1.Items(loopcount).SubItems(5).Text)
+            Dim Card1Text As String
+            Dim Card2Text As String
+            Dim Card3Text As String
+            Dim Card4Text As String
+            Dim Card5Text As String
 
-            If oldCredit < 10 Then
-                firstspink1 = "0" & oldCredit.ToString
+            If Card1 < 10 Then
+                Card1Text = "0" & Card1.ToString
             Else
-                firstspink1 = oldCredit
+                Card1Text = Card1
             End If
 
-            If newCredit < 10 Then
-                firstspink2 = "0" & newCredit.ToString
+            If Card2 < 10 Then
+                Card2Text = "0" & Card2.ToString
             Else
-                firstspink2 = newCredit
+                Card2Text = Card2
             End If
 
-            If deal < 10 Then
-                firstspink3 = "0" & deal.ToString
+            If Card3 < 10 Then
+                Card3Text = "0" & Card3.ToString
             Else
-                firstspink3 = deal
+                Card3Text = Card3
             End If
 
-            If deal2 < 10 Then
-                firstspink4 = "0" & deal2.ToString
+            If Card4 < 10 Then
+                Card4Text = "0" & Card4.ToString
             Else
-                firstspink4 = deal2
+                Card4Text = Card4
             End If
 
-            If deal3 < 10 Then
-                firstspink5 = "0" & deal3.ToString
+            If Card5 < 10 Then
+                Card5Text = "0" & Card5.ToString
             Else
-                firstspink5 = deal3
+                Card5Text = Card5
             End If
 
-            loopcount2 = Array.IndexOf(myarrday, UserID)
-            oldCredit = CInt(myarrday2.GetValue(loopcount2))
+            Slot = Array.IndexOf(myarrday, UserID)
+            Dim Credit As Integer = CInt(myarrday2.GetValue(Slot))
 
             ' Same layout as the FIRST message, with the held and redrawn cards in their original
             ' positions.
-            DapiESP(UserID, "FINAL:xxx" & firstspink1.ToString & "xxx" & firstspink2.ToString & "xxx" & firstspink3.ToString & "xxx" & firstspink4.ToString & "xxx" & firstspink5.ToString & ":xx" & oldCredit.ToString & "x", 5000)
+            DapiESP(UserID, "FINAL:xxx" & Card1Text & "xxx" & Card2Text & "xxx" & Card3Text & "xxx" & Card4Text & "xxx" & Card5Text & ":xx" & Credit.ToString & "x", 5000)
 
             SecondSpinNow = Now()
             ts = SecondSpinNow.Subtract(SecondSpinStart)
