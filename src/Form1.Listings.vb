@@ -16,22 +16,19 @@ Partial Public Class Form1
 
         If ListView1.SelectedIndices.Count > 0 Then
             Dim index As Integer = ListView1.SelectedIndices(0)
-            Dim tmpstring, sayit As String
+            Dim playername, sayit As String
 
             ' The button caption holds the round state: "2nd Spin" means the first deal is on the
             ' list, "Next Round" means the final deal is. Any other caption means no deal to read.
             If Button_NextRound.Text = "2nd Spin" Then
-                sayit = ListView1.Items(index).SubItems(0).Text.ToString
-                tmpstring = "Your 1st Deal was - " + Returnitem(ListView1.Items(index).SubItems(1).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(2).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(3).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(4).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(5).Text)
-                ' DapiESP takes the player name first and the text second. This branch keeps the
-                ' name in sayit, the next branch keeps it in tmpstring, but both send the name
-                ' first.
-                DapiESP(sayit, tmpstring, 5000)
+                playername = ListView1.Items(index).SubItems(0).Text
+                sayit = "Your 1st Deal was - " + Returnitem(ListView1.Items(index).SubItems(1).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(2).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(3).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(4).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(5).Text)
+                DapiESP(playername, sayit, 5000)
 
             ElseIf Button_NextRound.Text = "Next Round" Then
-                tmpstring = ListView1.Items(index).SubItems(0).Text.ToString
+                playername = ListView1.Items(index).SubItems(0).Text
                 sayit = "Your Last Deal was - " + Returnitem(ListView1.Items(index).SubItems(1).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(2).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(3).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(4).Text) + " , " + Returnitem(ListView1.Items(index).SubItems(5).Text)
-                DapiESP(tmpstring, sayit, 5000)
+                DapiESP(playername, sayit, 5000)
 
             Else
                 MsgBox("No Deal Data to Say", MsgBoxStyle.OkOnly)
@@ -54,9 +51,9 @@ Partial Public Class Form1
             Dim lang As String = "Dealing your Cards..one moment please.."
             DapiSpeak(lang, 5000)
             Dim cnt1 As Integer
-            Dim t2, u, v, w, x1, y1, z1 As Integer
-            Dim r2, column, playername As String
-            Dim column1, column2, column3 As String
+            Dim Slot, Credit, Card1, Card2, Card3, Card4, Card5 As Integer
+            Dim playername As String
+            Dim Card1Text, Card2Text, Card3Text, Card4Text, Card5Text As String
             Dim ts As TimeSpan
 
             For cnt1 = 0 To ListView1.Items.Count - 1
@@ -70,54 +67,54 @@ Partial Public Class Form1
                 ' The cell text is converted implicitly to Integer. A player with no cards is
                 ' skipped, as List Deals skips them.
                 If ListView1.Items(cnt1).SubItems(1).Text = "" Then Continue For
-                v = ListView1.Items(cnt1).SubItems(1).Text
-                w = ListView1.Items(cnt1).SubItems(2).Text
-                x1 = ListView1.Items(cnt1).SubItems(3).Text
-                y1 = ListView1.Items(cnt1).SubItems(4).Text
-                z1 = ListView1.Items(cnt1).SubItems(5).Text
+                Card1 = ListView1.Items(cnt1).SubItems(1).Text
+                Card2 = ListView1.Items(cnt1).SubItems(2).Text
+                Card3 = ListView1.Items(cnt1).SubItems(3).Text
+                Card4 = ListView1.Items(cnt1).SubItems(4).Text
+                Card5 = ListView1.Items(cnt1).SubItems(5).Text
 
                 ' Card numbers are padded to two digits so every field in the message has the same
                 ' width, e.g. 7 -> "07", 12 -> "12".
-                If v < 10 Then
-                    r2 = "0" + v.ToString
+                If Card1 < 10 Then
+                    Card1Text = "0" + Card1.ToString
                 Else
-                    r2 = v
+                    Card1Text = Card1
                 End If
 
-                If w < 10 Then
-                    column1 = "0" + w.ToString
+                If Card2 < 10 Then
+                    Card2Text = "0" + Card2.ToString
                 Else
-                    column1 = w
+                    Card2Text = Card2
                 End If
 
-                If x1 < 10 Then
-                    column2 = "0" + x1.ToString
+                If Card3 < 10 Then
+                    Card3Text = "0" + Card3.ToString
                 Else
-                    column2 = x1
+                    Card3Text = Card3
                 End If
 
-                If y1 < 10 Then
-                    column3 = "0" + y1.ToString
+                If Card4 < 10 Then
+                    Card4Text = "0" + Card4.ToString
                 Else
-                    column3 = y1
+                    Card4Text = Card4
                 End If
 
-                If z1 < 10 Then
-                    column = "0" + z1.ToString
+                If Card5 < 10 Then
+                    Card5Text = "0" + Card5.ToString
                 Else
-                    column = z1
+                    Card5Text = Card5
                 End If
 
                 ' myarrday and myarrday2 are parallel arrays, so a player's points sit at the same
                 ' index as the name. A name that is not found gives -1, and GetValue then throws.
-                t2 = Array.IndexOf(myarrday, playername)
+                Slot = Array.IndexOf(myarrday, playername)
 
-                u = myarrday2.GetValue(t2)
+                Credit = myarrday2.GetValue(Slot)
 
                 ' The message is built as, e.g., "FIRST:xxx07xxx12xxx03xxx44xxx09:xx150x", with
                 ' five padded cards and then the points. The final round sends the same format
                 ' with a "FINAL" prefix.
-                sayit = "FIRST:xxx" + r2.ToString() + "xxx" + column1.ToString() + "xxx" + column2.ToString() + "xxx" + column3.ToString() + "xxx" + column.ToString() + ":xx" + u.ToString() + "x"
+                sayit = "FIRST:xxx" + Card1Text + "xxx" + Card2Text + "xxx" + Card3Text + "xxx" + Card4Text + "xxx" + Card5Text + ":xx" + Credit.ToString() + "x"
 
                 DapiESP(playername, sayit, 5000)
 
@@ -139,9 +136,9 @@ Partial Public Class Form1
             DapiSpeak(sayit, 5000)
 
             Dim cnt1 As Integer
-            Dim t2, u, v, w, x1, y1, z1 As Integer
-            Dim r3, column, playername As String
-            Dim column1, column2, column3 As String
+            Dim Slot, Credit, Card1, Card2, Card3, Card4, Card5 As Integer
+            Dim playername As String
+            Dim Card1Text, Card2Text, Card3Text, Card4Text, Card5Text As String
             Dim ts As TimeSpan
 
             For cnt1 = 0 To ListView1.Items.Count - 1
@@ -151,47 +148,47 @@ Partial Public Class Form1
                 ReSendStart = Now
 
                 If ListView1.Items(cnt1).SubItems(1).Text = "" Then Continue For
-                v = ListView1.Items(cnt1).SubItems(1).Text
-                w = ListView1.Items(cnt1).SubItems(2).Text
-                x1 = ListView1.Items(cnt1).SubItems(3).Text
-                y1 = ListView1.Items(cnt1).SubItems(4).Text
-                z1 = ListView1.Items(cnt1).SubItems(5).Text
+                Card1 = ListView1.Items(cnt1).SubItems(1).Text
+                Card2 = ListView1.Items(cnt1).SubItems(2).Text
+                Card3 = ListView1.Items(cnt1).SubItems(3).Text
+                Card4 = ListView1.Items(cnt1).SubItems(4).Text
+                Card5 = ListView1.Items(cnt1).SubItems(5).Text
 
-                If v < 10 Then
-                    r3 = "0" + v.ToString
+                If Card1 < 10 Then
+                    Card1Text = "0" + Card1.ToString
                 Else
-                    r3 = v
+                    Card1Text = Card1
                 End If
 
-                If w < 10 Then
-                    column1 = "0" + w.ToString
+                If Card2 < 10 Then
+                    Card2Text = "0" + Card2.ToString
                 Else
-                    column1 = w
+                    Card2Text = Card2
                 End If
 
-                If x1 < 10 Then
-                    column2 = "0" + x1.ToString
+                If Card3 < 10 Then
+                    Card3Text = "0" + Card3.ToString
                 Else
-                    column2 = x1
+                    Card3Text = Card3
                 End If
 
-                If y1 < 10 Then
-                    column3 = "0" + y1.ToString
+                If Card4 < 10 Then
+                    Card4Text = "0" + Card4.ToString
                 Else
-                    column3 = y1
+                    Card4Text = Card4
                 End If
 
-                If z1 < 10 Then
-                    column = "0" + z1.ToString
+                If Card5 < 10 Then
+                    Card5Text = "0" + Card5.ToString
                 Else
-                    column = z1
+                    Card5Text = Card5
                 End If
 
-                t2 = Array.IndexOf(myarrday, playername)
+                Slot = Array.IndexOf(myarrday, playername)
 
-                u = myarrday2.GetValue(t2)
+                Credit = myarrday2.GetValue(Slot)
 
-                sayit = "FINAL:xxx" + r3.ToString() + "xxx" + column1.ToString() + "xxx" + column2.ToString() + "xxx" + column3.ToString() + "xxx" + column.ToString() + ":xx" + u.ToString() + "x"
+                sayit = "FINAL:xxx" + Card1Text + "xxx" + Card2Text + "xxx" + Card3Text + "xxx" + Card4Text + "xxx" + Card5Text + ":xx" + Credit.ToString() + "x"
 
                 DapiESP(playername, sayit, 5000)
 
