@@ -71,10 +71,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button_GetNumbers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetNumbers.Click
-        Dim aas As String
-        Dim round As String
+        Dim picktext As String
+        Dim avie As String
         Dim Score As Integer
-        Dim aa As Integer
+        Dim listindex As Integer
         GB_TieBreaker.Enabled = False
         Array.Clear(GetText, 0, GetText.Length)
         Array.Clear(GetTextPick, 0, GetTextPick.Length)
@@ -111,25 +111,25 @@ Partial Public Class Form1
                         position2 = RTB_Temp.TextLength
                     End If
                     'Hopefully the name is there
-                    round = Mid(RTB_Temp.Text, position + 9, position2 - position - 9)
+                    avie = Mid(RTB_Temp.Text, position + 9, position2 - position - 9)
                     'Now Grab the score (number)
                     startposition = InStr(position2, RTB_Temp.Text, vbLf)
                     ' The number text runs from just after ": " to the next vbLf. That vbLf also
                     ' becomes the start of the search for the next ESP line. A last line with no
                     ' vbLf after it runs to the end of the text, which ends the search.
                     If startposition < 1 Then startposition = RTB_Temp.TextLength + 1
-                    aas = Mid(RTB_Temp.Text, position2 + 2, startposition - position2 - 2)
+                    picktext = Mid(RTB_Temp.Text, position2 + 2, startposition - position2 - 2)
                     ' MakeNumber keeps only the digits, so "4x2" gives 42. With no digits, or with
                     ' more than an Integer holds, Score is 0, which the range check rejects.
-                    If Not Integer.TryParse(MakeNumber(aas), Score) Then Score = 0
+                    If Not Integer.TryParse(MakeNumber(picktext), Score) Then Score = 0
                     If Score > 0 And Score < 101 Then
                         ' There is one slot per sender, so a later ESP from the same name
                         ' overwrites the earlier one and the last message wins. A new sender takes
                         ' the first empty slot.
-                        Dim getindex As Integer = Array.IndexOf(GetText, round)
+                        Dim getindex As Integer = Array.IndexOf(GetText, avie)
                         If getindex = -1 Then
                             getindex = Array.IndexOf(GetText, Nothing)
-                            GetText.SetValue(round, getindex)
+                            GetText.SetValue(avie, getindex)
                         End If
                         GetTextPick.SetValue(Score, getindex)
                     End If
@@ -141,19 +141,19 @@ Partial Public Class Form1
             startposition = 0
             For startposition = 0 To GetText.Length - 1
                 If GetText.GetValue(startposition) <> Nothing Then
-                    round = GetText.GetValue(startposition)
+                    avie = GetText.GetValue(startposition)
                     position = 0
-                    If Array.IndexOf(TBArray(TBAN), round) > -1 Then
-                        aa = Array.IndexOf(TBArray(TBAN), round)
-                        Dim aviestring As String = CStr(TBArray2(TBAN).GetValue(aa))
-                        aa = CheckedListBox1.Items.IndexOf(aviestring + " - " + TBArray(TBAN).GetValue(aa))
-                        If CheckedListBox1.GetItemCheckState(aa) = CheckState.Checked Then 'Check if on list and ticked
+                    If Array.IndexOf(TBArray(TBAN), avie) > -1 Then
+                        listindex = Array.IndexOf(TBArray(TBAN), avie)
+                        Dim aviestring As String = CStr(TBArray2(TBAN).GetValue(listindex))
+                        listindex = CheckedListBox1.Items.IndexOf(aviestring + " - " + TBArray(TBAN).GetValue(listindex))
+                        If CheckedListBox1.GetItemCheckState(listindex) = CheckState.Checked Then 'Check if on list and ticked
                             position = 1
                         End If
                     End If
                     If CheckedListBox1.CheckedItems.Count = 0 Then position = 1 ' No Checked List 
                     If position = 1 Then
-                        position = Array.IndexOf(RoundNames, round)
+                        position = Array.IndexOf(RoundNames, avie)
                         'We have our avie on the list, get pick and check/update pick
                         RTB_Temp.Text = GetTextPick.GetValue(startposition)
                         If position > -1 Then
@@ -162,10 +162,10 @@ Partial Public Class Form1
                                 PickReplyStart = Now
                                 If Array.IndexOf(RoundPick, GetTextPick.GetValue(startposition)) > -1 Then
                                     TB_Temp.Text = RoundPick.GetValue(position)
-                                    DapiESP(round, "Your New Pick of " & RTB_Temp.Text & " Has Already been sent in, Your Number is still " & TB_Temp.Text, 5000)
+                                    DapiESP(avie, "Your New Pick of " & RTB_Temp.Text & " Has Already been sent in, Your Number is still " & TB_Temp.Text, 5000)
                                 Else
                                     RoundPick.SetValue(GetTextPick.GetValue(startposition), position)
-                                    DapiESP(round, "Your Pick has been change to " & RTB_Temp.Text, 5000)
+                                    DapiESP(avie, "Your Pick has been change to " & RTB_Temp.Text, 5000)
                                 End If
                                 PickReplyNow = Now
                                 Do Until PickReplyNow.Subtract(PickReplyStart).TotalMilliseconds >= interval
@@ -176,14 +176,14 @@ Partial Public Class Form1
                             PickReplyStart = Now
                             'Check it is not a duplicate
                             If Array.IndexOf(RoundPick, GetTextPick.GetValue(startposition)) > -1 Then
-                                DapiESP(round, "Your Pick of " & RTB_Temp.Text & " Has Already been sent in, Please pick again", 5000)
+                                DapiESP(avie, "Your Pick of " & RTB_Temp.Text & " Has Already been sent in, Please pick again", 5000)
                             Else
                                 ' A new player takes the first empty name slot. RoundPick uses the
                                 ' same index so name and pick stay paired.
                                 position = Array.IndexOf(RoundNames, Nothing)
                                 RoundPick.SetValue(GetTextPick.GetValue(startposition), position)
-                                RoundNames.SetValue(round, position)
-                                DapiESP(round, "Your Pick of " & RTB_Temp.Text & " Has been Accepted", 5000)
+                                RoundNames.SetValue(avie, position)
+                                DapiESP(avie, "Your Pick of " & RTB_Temp.Text & " Has been Accepted", 5000)
                             End If
                             PickReplyNow = Now
                             Do Until PickReplyNow.Subtract(PickReplyStart).TotalMilliseconds >= interval
@@ -199,8 +199,8 @@ Partial Public Class Form1
             RTB_TieBreaker.Clear()
             For startposition = 0 To RoundNames.Length - 1
                 If RoundNames.GetValue(startposition) <> Nothing Then
-                    round = RoundNames.GetValue(startposition)
-                    RTB_TieBreaker.AppendText(round & " - ")
+                    avie = RoundNames.GetValue(startposition)
+                    RTB_TieBreaker.AppendText(avie & " - ")
                     RTB_TieBreaker.AppendText(RoundPick.GetValue(startposition))
                     RTB_TieBreaker.AppendText(vbCrLf)
                 End If
@@ -213,14 +213,14 @@ Partial Public Class Form1
     ''' The digits are returned as a string, and callers convert it to a number.
     ''' </summary>
     Private Function MakeNumber(ByVal word As String)
-        Dim chartax As Integer
+        Dim charindex As Integer
         Dim charnumber As Integer
         Dim realnumber As String
-        For chartax = 1 To word.Length ' Search whole string
-            charnumber = Asc(Mid(word, chartax, 1))
+        For charindex = 1 To word.Length ' Search whole string
+            charnumber = Asc(Mid(word, charindex, 1))
             ' If numeric
             If charnumber > 47 And charnumber < 58 Then
-                realnumber = realnumber & Mid(word, chartax, 1)
+                realnumber = realnumber & Mid(word, charindex, 1)
             End If
         Next
         ' 0 stands for "no digits". It lies outside the accepted 1 to 100.
