@@ -435,30 +435,31 @@ Partial Public Class Form1
         CB_Pointsmonth.Text = "Pick Avatar"
     End Function
     Private Function Manual_add_round() As Object
-        Dim i, oldPoints As String
-        Dim a, b, c As Integer
+        Dim NewPoints, oldPoints As String
+        Dim pointsdone, iFoundInArray, previousscore As Integer
         If Not Me.tb_pointsmanual.Text = "" Then
             ' Matching is exact and case-sensitive, so a name typed in a different case is added
             ' as a new player.
-            b = Array.IndexOf(myarround, Me.tb_pointsmanual.Text)
-            If b > -1 Then
-                a = Me.NUD_manualadd.Value
-                c = myarround2.GetValue(b)
+            iFoundInArray = Array.IndexOf(myarround, Me.tb_pointsmanual.Text)
+            If iFoundInArray > -1 Then
+                pointsdone = Me.NUD_manualadd.Value
+                previousscore = myarround2.GetValue(iFoundInArray)
                 ' The control's value is added to the current points, not put in their place.
-                a = a + c
-                i = a
-                oldPoints = c
+                pointsdone = pointsdone + previousscore
+                NewPoints = pointsdone
+                oldPoints = previousscore
                 ' The change is announced before the new value is stored.
-                Call DapiSpeak("This Rounds Points for " & Me.tb_pointsmanual.Text & " have been Manually Changed from " & oldPoints & " to " & i, 5000)
-                myarround2.SetValue(a, b)
+                Call DapiSpeak("This Rounds Points for " & Me.tb_pointsmanual.Text & " have been Manually Changed from " & oldPoints & " to " & NewPoints, 5000)
+                myarround2.SetValue(pointsdone, iFoundInArray)
             Else
-                ' Takes the first empty slot. When none is left, b is -1 and SetValue throws.
-                b = Array.IndexOf(myarround, Nothing)
-                myarround.SetValue(Me.tb_pointsmanual.Text, b)
-                a = Me.NUD_manualadd.Value
-                myarround2.SetValue(a, b)
-                i = a
-                Call DapiSpeak(Me.tb_pointsmanual.Text & " Has been Manually added to this round with " & i & " Points", 5000)
+                ' Takes the first empty slot. When none is left, iFoundInArray is -1 and SetValue
+                ' throws.
+                iFoundInArray = Array.IndexOf(myarround, Nothing)
+                myarround.SetValue(Me.tb_pointsmanual.Text, iFoundInArray)
+                pointsdone = Me.NUD_manualadd.Value
+                myarround2.SetValue(pointsdone, iFoundInArray)
+                NewPoints = pointsdone
+                Call DapiSpeak(Me.tb_pointsmanual.Text & " Has been Manually added to this round with " & NewPoints & " Points", 5000)
             End If
             Call ReSort_Points()
         Else
