@@ -335,7 +335,7 @@ Partial Public Class Form1
                     HTH = HTH + 1
                 End If
             Next j
-            StatusBar1.Panels(4).Text = HTH.ToString
+            SBP_Left2HoldAmount.Text = HTH.ToString
 
             If HTH = 0 Then
                 Label_lefttohold.Text = "All Holds Are In!!"

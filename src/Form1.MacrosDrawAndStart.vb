@@ -568,8 +568,7 @@ Partial Public Class Form1
                 ' text like "Round Number = 3".
                 RoundNumber = MakeNumber(Mid(RTB_FileTemp.Text, textpositionStart, Endposition - textpositionStart))
 
-                ' Panel 1 shows the number of players restored.
-                StatusBar1.Panels(1).Text = ListView1.Items.Count.ToString
+                SBP_PlayersAmount.Text = ListView1.Items.Count.ToString
                 Label_RoundNumber.Text = "Round " & RoundNumber.ToString & " of " & NUD_NumberOfRounds.Value.ToString
 
                 textpositionStart = InStr(RTB_FileTemp.Text, "GetRegs = ")

@@ -211,7 +211,7 @@ Partial Public Class Form1
         RunBackup()
         ReSort_Points()
 
-        StatusBar1.Panels.Item(1).Text = ListView1.Items.Count.ToString
+        SBP_PlayersAmount.Text = ListView1.Items.Count.ToString
         Return dummy
     End Function
 
@@ -302,7 +302,7 @@ Partial Public Class Form1
                 k += 1
             End If
         Next
-        StatusBar1.Panels.Item(4).Text = k.ToString
+        SBP_Left2HoldAmount.Text = k.ToString
 
         If k = 0 Then
             Label_lefttohold.Text = "All Holds Are In!!"
@@ -428,7 +428,7 @@ Partial Public Class Form1
             End If
             RunBackup()
             ReSort_Points()
-            StatusBar1.Panels.Item(1).Text = ListView1.Items.Count.ToString
+            SBP_PlayersAmount.Text = ListView1.Items.Count.ToString
 
         Else
             MsgBox("No Avie Selected")

@@ -128,7 +128,7 @@ Partial Public Class Form1
         Label_lefttohold.Text = "Left To Hold = N/A"
         Label_lefttohold.ForeColor = Control.DefaultForeColor
         Label_GoodHands.Text = "Good Hands = " & "0"
-        StatusBar1.Panels(7).Text = "0"
+        SBP_GoodHandsAmount.Text = "0"
 
     End Function
 
@@ -483,10 +483,10 @@ Partial Public Class Form1
 
 
         Button_NextRound.Enabled = False
-        StatusBar1.Panels(4).Text = ListView1.Items.Count.ToString
+        SBP_Left2HoldAmount.Text = ListView1.Items.Count.ToString
         Label_lefttohold.Text = "Left To Hold = " & ListView1.Items.Count.ToString
         Label_lefttohold.ForeColor = Control.DefaultForeColor
-        StatusBar1.Panels(7).Text = count.ToString
+        SBP_GoodHandsAmount.Text = count.ToString
         Label_GoodHands.Text = "Good Hands = " & count.ToString
         Button_UpdateHolds.Enabled = True
         Button_CheckHolds.Enabled = True
@@ -777,7 +777,7 @@ Partial Public Class Form1
 
         MI_ESPReqHolds.Enabled = False
 
-        StatusBar1.Panels(7).Text = count.ToString
+        SBP_GoodHandsAmount.Text = count.ToString
         Label_lefttohold.Text = "Left To Hold = N/A"
         Label_lefttohold.ForeColor = Control.DefaultForeColor
         Label_GoodHands.Text = "Good Hands = " & count.ToString
