@@ -536,7 +536,7 @@ Partial Public Class Form1
                 ListView1.Items.Clear()
                 Dim textpositionStart, textpositionend, Endposition, avieno, SubItemCount, ListViewEnd As Integer
                 textpositionStart = 1
-                ListViewEnd = InStr(RTB_FileTemp.Text, " *** END OF LISTVIEW *** " & Chr(10))
+                ListViewEnd = InStr(RTB_FileTemp.Text, " *** END OF LISTVIEW *** " & vbLf)
                 textpositionend = InStr(RTB_FileTemp.Text, vbLf)
 
                 ' Each saved row is one line. It holds comma-separated values for columns 1

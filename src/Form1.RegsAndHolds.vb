@@ -115,7 +115,7 @@ Partial Public Class Form1
             Dim text As Object
             ' The grab is given a buffer of 32678 null characters together with its length. A
             ' result shorter than 5 characters is treated as a timeout.
-            text = New String(Chr(0), 32678) ' Fill Variant with String of nulls.
+            text = New String(vbNullChar, 32678) ' Fill Variant with String of nulls.
             RTB_Temp.Text = DapiGetText(CStr(text), Len(text), 5000)
             If RTB_Temp.TextLength < 5 Then
                 MsgBox("DapiTimeOut - No Text Grabbed")
@@ -127,7 +127,7 @@ Partial Public Class Form1
                     ' Loops until the last "Starting round N of" announcement, so only
                     ' registrations after the latest start of this round are read. If the
                     ' announcement is not found, i stays 1 and the whole grabbed text is scanned.
-                    j = InStr(i, RTB_Temp.Text, Chr(10) & hostname & ": Starting round " & RoundNumber.ToString & " of ")
+                    j = InStr(i, RTB_Temp.Text, vbLf & hostname & ": Starting round " & RoundNumber.ToString & " of ")
                     If j > 0 Then
                         i = j + 1
                     End If
@@ -135,7 +135,7 @@ Partial Public Class Form1
                 'loop through new lines and look for ESP from. This filters out names eg Bob hold over a thread
                 'the last round registration
                 While i < RTB_Temp.TextLength And i > 0
-                    j = InStr(i, RTB_Temp.Text, Chr(10) & "ESP from ")
+                    j = InStr(i, RTB_Temp.Text, vbLf & "ESP from ")
                     If j > 0 Then
                         j = j + 1
                         k = InStr(j, RTB_Temp.Text, ": ")
@@ -146,7 +146,7 @@ Partial Public Class Form1
                         ' "ESP from Bob: register me!" the name starts at j + 9 and runs k - j - 9
                         ' = 3 characters, giving "Bob".
                         name = CType(Mid(RTB_Temp.Text, j + 9, k - j - 9), String)
-                        i = InStr(k, RTB_Temp.Text, Chr(10))
+                        i = InStr(k, RTB_Temp.Text, vbLf)
                         ' A last line with no line feed after it runs to the end of the text.
                         If i < 1 Then i = RTB_Temp.TextLength + 1
                         line = CType(Mid(RTB_Temp.Text, k + 2, i - k - 2), String)
@@ -157,7 +157,7 @@ Partial Public Class Form1
                             ' appears later in the grabbed text. That is the text MI_DeletePlayer
                             ' speaks, so a player deleted after registering is not added back by
                             ' the next grab.
-                            If AvieIndex(name) = -1 And InStr(k, RTB_Temp.Text, Chr(10) & hostname & ": " & name & " has been removed from the list") = 0 Then
+                            If AvieIndex(name) = -1 And InStr(k, RTB_Temp.Text, vbLf & hostname & ": " & name & " has been removed from the list") = 0 Then
                                 ListView1.Items.Add(name)
                                 Index = CInt(AvieIndex(name))
                                 ' Adds Columns.Count - 1 empty sub-items so that SubItems(1) to
@@ -237,7 +237,7 @@ Partial Public Class Form1
             'grab the text from vz and parse
             RTB_Temp.Clear()
             Dim text As Object
-            text = New String(Chr(0), 32678) ' Fill Variant with String of nulls.
+            text = New String(vbNullChar, 32678) ' Fill Variant with String of nulls.
             RTB_Temp.Text = DapiGetText(CStr(text), Len(text), 5000)
             If RTB_Temp.TextLength < 5 Then
                 MsgBox("DapiTimeOut - No Text Grabbed")
@@ -248,7 +248,7 @@ Partial Public Class Form1
                 While j > 0
                     ' Anchors on the last "Dealing your Cards" line so that holds sent for an
                     ' earlier deal are ignored.
-                    j = InStr(i, RTB_Temp.Text, Chr(10) & hostname & ": Dealing your Cards..one moment please..")
+                    j = InStr(i, RTB_Temp.Text, vbLf & hostname & ": Dealing your Cards..one moment please..")
                     If j > 0 Then
                         i = j + 1
                     End If
@@ -256,7 +256,7 @@ Partial Public Class Form1
                 'loop through each line and look for ESP from, this filters out people dumb enough to talk in the thread
                 'look for players holds
                 While i < RTB_Temp.TextLength And i > 0
-                    j = InStr(i, RTB_Temp.Text, Chr(10) & "ESP from ")
+                    j = InStr(i, RTB_Temp.Text, vbLf & "ESP from ")
                     If j > 0 Then
                         j = j + 1
                         k = InStr(j, RTB_Temp.Text, ": ")
@@ -264,7 +264,7 @@ Partial Public Class Form1
                             k = RTB_Temp.TextLength
                         End If
                         name = CType(Mid(RTB_Temp.Text, j + 9, k - j - 9), String) 'pick up name if it is an in world person
-                        i = InStr(k, RTB_Temp.Text, Chr(10))
+                        i = InStr(k, RTB_Temp.Text, vbLf)
                         If i < 1 Then i = RTB_Temp.TextLength + 1
                         line = CType(Mid(RTB_Temp.Text, k + 2, i - k - 2), String) 'pick up what they have sent
                         If line.Length = 16 Then

@@ -80,7 +80,7 @@ Partial Public Class Form1
         Array.Clear(GetTextPick, 0, GetTextPick.Length)
         ' A buffer of 32678 null characters is passed with its length for the chat log to be read
         ' into.
-        Dim chatbuffer As Object = New String(Chr(0), 32678)
+        Dim chatbuffer As Object = New String(vbNullChar, 32678)
         RTB_Temp.Text = DapiGetText(CStr(chatbuffer), Len(chatbuffer), 1500) 'Get our chat Log
         ' Fewer than 5 characters back is treated as a failed read, and nothing is parsed.
         If RTB_Temp.TextLength < 5 Then
