@@ -245,7 +245,7 @@ Partial Public Class Form1
 
 #Region " DRAW PLAYER FOR PRIZE "
 
-    Private Sub Button_DP_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_DP.Click
+    Private Sub Button_DP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_DP.Click
         ' The button stays disabled during the draw so a second click cannot start another one.
         Button_DP.Enabled = False
         If ListView1.Items.Count = 0 Then

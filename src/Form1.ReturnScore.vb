@@ -4,7 +4,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Scores the first selected row's five cards and shows the best matching hand.
     ''' </summary>
-    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ReturnScore.Click
+    Private Sub MI_ReturnScore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ReturnScore.Click
 
         ' With no selection, nothing is shown.
         If Me.ListView1.SelectedIndices.Count > 0 Then
@@ -18,8 +18,6 @@ Partial Public Class Form1
             Dim card2 As Integer = CInt(Me.ListView1.Items(li_slot).SubItems(3).Text)
             Dim card3 As Integer = CInt(Me.ListView1.Items(li_slot).SubItems(4).Text)
             Dim card4 As Integer = CInt(Me.ListView1.Items(li_slot).SubItems(5).Text)
-
-            Dim max_slots As Integer = 0
 
             ' Bound 4 gives five slots, indexes 0 through 4.
             Dim li_sorted(4) As Integer
