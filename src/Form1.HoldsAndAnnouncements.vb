@@ -319,7 +319,7 @@ Partial Public Class Form1
                 ' held gives "10100".
                 ListView1.Items.Item(Index).SubItems(6).Text = r1 & r2 & r3 & r4 & r5
 
-                SpeakThis = TB_ManualHoldsAvie.Text.ToString & "'s Holds have been manually updated to " & r1 & "," & r2 & "," & r3 & "," & r4 & "," & r5
+                SpeakThis = TB_ManualHoldsAvie.Text & "'s Holds have been manually updated to " & r1 & "," & r2 & "," & r3 & "," & r4 & "," & r5
                 DapiSpeak(SpeakThis, 5000)
 
             End If
@@ -479,7 +479,7 @@ Partial Public Class Form1
             elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)
         Loop
         AskForRegsStart = Now
-        SpeakThis = "Your dealer is " & hostname.ToString
+        SpeakThis = "Your dealer is " & hostname
         DapiSpeak(SpeakThis, 5000)
         AskForRegsNow = Now
         elapsedTime2 = AskForRegsNow.Subtract(AskForRegsStart)

@@ -241,7 +241,7 @@ Partial Public Class Form1
                 ' The start time is reset for each player, so every line gets its own full
                 ' interval before the next one.
                 GoodDealsStart = Now
-                lang = ListView1.Items(i).SubItems(0).Text & " - " & ListView1.Items(i).SubItems(7).Text.ToString
+                lang = ListView1.Items(i).SubItems(0).Text & " - " & ListView1.Items(i).SubItems(7).Text
                 DapiSpeak(lang, 5000)
 
                 GoodDealsNow = Now
@@ -303,7 +303,7 @@ Partial Public Class Form1
                 Returnitem(ListView1.Items(i).SubItems(2).Text) + ", " + _
                 Returnitem(ListView1.Items(i).SubItems(3).Text) + ", " + _
                 Returnitem(ListView1.Items(i).SubItems(4).Text) + ", " + _
-                Returnitem(ListView1.Items(i).SubItems(5).Text) + " - (" + ListView1.Items(i).SubItems(7).Text.ToString + ")"
+                Returnitem(ListView1.Items(i).SubItems(5).Text) + " - (" + ListView1.Items(i).SubItems(7).Text + ")"
 
                 DapiSpeak(lang, 5000)
 
@@ -344,7 +344,6 @@ Partial Public Class Form1
 
         Me.Enabled = False
         ListPlayersStart = Now
-        Dim lvsi As ListViewItem.ListViewSubItem
         Dim i As Integer
         Dim ts As TimeSpan
         Dim lang As String
@@ -372,11 +371,9 @@ Partial Public Class Form1
 
         For i = 0 To (ListView1.Items.Count - 1)
             ListPlayersStart = Now
-            lvsi = ListView1.Items(i).SubItems(0)
-            lang = lvsi.Text
+            lang = ListView1.Items(i).SubItems(0).Text
 
             DapiSpeak(lang, 5000)
-            lvsi.Text = lang
 
             ListPlayersNow = Now
             ts = ListPlayersNow.Subtract(ListPlayersStart)
@@ -518,10 +515,10 @@ Partial Public Class Form1
                 ' Any caption other than "2nd Spin" is read as "Last Deal was", including a
                 ' caption that shows no deal has been made.
                 If Button_NextRound.Text = "2nd Spin" Then
-                    tmpstring = ListView1.Items(index).SubItems(0).Text.ToString & " 1st Deal is - " & ListView1.Items(index).SubItems(7).Text.ToString
+                    tmpstring = ListView1.Items(index).SubItems(0).Text & " 1st Deal is - " & ListView1.Items(index).SubItems(7).Text
                     DapiSpeak(tmpstring, 5000)
                 Else
-                    tmpstring = ListView1.Items(index).SubItems(0).Text.ToString & " Last Deal was - " & ListView1.Items(index).SubItems(7).Text.ToString
+                    tmpstring = ListView1.Items(index).SubItems(0).Text & " Last Deal was - " & ListView1.Items(index).SubItems(7).Text
                     DapiSpeak(tmpstring, 5000)
                 End If
 

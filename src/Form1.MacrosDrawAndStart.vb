@@ -331,7 +331,7 @@ Partial Public Class Form1
                 AlreadyWon.SetValue(ListView1.Items(i).SubItems(0).Text, RandomNumber)
 
                 DapiESP(ListView1.Items(i).SubItems(0).Text, "You've won a Prize", 5000)
-                DapiSpeak("The Winner Is - " & ListView1.Items(i).SubItems(0).Text.ToString, 5000)
+                DapiSpeak("The Winner Is - " & ListView1.Items(i).SubItems(0).Text, 5000)
 
             End If
         End If

@@ -105,7 +105,6 @@ Partial Public Class Form1
         Dim line As String
         Dim response As String = "register me!"
         Dim elapsed As System.TimeSpan
-        Dim dummy As Object
 
         If DapiIsVZThere() = False Then 'check VZones is there
             MsgBox("VZones is not running")
@@ -145,11 +144,11 @@ Partial Public Class Form1
                         ' j was moved past the line feed, and "ESP from " is 9 characters. For
                         ' "ESP from Bob: register me!" the name starts at j + 9 and runs k - j - 9
                         ' = 3 characters, giving "Bob".
-                        name = CType(Mid(RTB_Temp.Text, j + 9, k - j - 9), String)
+                        name = Mid(RTB_Temp.Text, j + 9, k - j - 9)
                         i = InStr(k, RTB_Temp.Text, vbLf)
                         ' A last line with no line feed after it runs to the end of the text.
                         If i < 1 Then i = RTB_Temp.TextLength + 1
-                        line = CType(Mid(RTB_Temp.Text, k + 2, i - k - 2), String)
+                        line = Mid(RTB_Temp.Text, k + 2, i - k - 2)
                         ' The whole message must equal "register me!", ignoring case. Extra words
                         ' or trailing spaces do not register the player.
                         If LCase(line) = response Then
@@ -159,7 +158,7 @@ Partial Public Class Form1
                             ' the next grab.
                             If AvieIndex(name) = -1 And InStr(k, RTB_Temp.Text, vbLf & hostname & ": " & name & " has been removed from the list") = 0 Then
                                 ListView1.Items.Add(name)
-                                Index = CInt(AvieIndex(name))
+                                Index = AvieIndex(name)
                                 ' Adds Columns.Count - 1 empty sub-items so that SubItems(1) to
                                 ' SubItems(6) exist. Later code reads SubItems(6) for holds, so
                                 ' the list needs at least seven columns.
@@ -212,7 +211,6 @@ Partial Public Class Form1
         ReSort_Points()
 
         SBP_PlayersAmount.Text = ListView1.Items.Count.ToString
-        Return dummy
     End Function
 
     'grabs and parses holds from vz
@@ -229,7 +227,6 @@ Partial Public Class Form1
         Dim Card3 As String
         Dim Card4 As String
         Dim Card5 As String
-        Dim dummy As Object
 
         If DapiIsVZThere() = False Then 'check vz is there
             MsgBox("VZones is not running")
@@ -263,14 +260,14 @@ Partial Public Class Form1
                         If k < 1 Then
                             k = RTB_Temp.TextLength
                         End If
-                        name = CType(Mid(RTB_Temp.Text, j + 9, k - j - 9), String) 'pick up name if it is an in world person
+                        name = Mid(RTB_Temp.Text, j + 9, k - j - 9) 'pick up name if it is an in world person
                         i = InStr(k, RTB_Temp.Text, vbLf)
                         If i < 1 Then i = RTB_Temp.TextLength + 1
-                        line = CType(Mid(RTB_Temp.Text, k + 2, i - k - 2), String) 'pick up what they have sent
+                        line = Mid(RTB_Temp.Text, k + 2, i - k - 2) 'pick up what they have sent
                         If line.Length = 16 Then
                             If LCase(Mid(line, 1, 7)) = "i hold " Then 'if length is 16 then it may be the first try of holds
 
-                                Index = CInt(AvieIndex(name))
+                                Index = AvieIndex(name)
                                 Card1 = Mid(line, 8, 1)
                                 Card2 = Mid(line, 10, 1)
                                 Card3 = Mid(line, 12, 1)
@@ -311,7 +308,6 @@ Partial Public Class Form1
             Label_lefttohold.Text = "Left To Hold = " & k.ToString
             Label_lefttohold.ForeColor = DefaultForeColor
         End If
-        Return dummy
     End Function
 
     'checks and makes sure everyone has sent in holds then starts next round. Otherwise loops through players and esps those who haven't sent in holds
@@ -338,10 +334,8 @@ Partial Public Class Form1
             If ListView1.Items(i).SubItems(6).Text = "" Then
                 ok = False
                 CheckHoldsStart = Now
-                Dim index As System.Windows.Forms.ListViewItem.ListViewSubItem = ListView1.Items.Item(i).SubItems(0)
-                Dim name As String = CType(index.Text, String)
+                Dim name As String = ListView1.Items.Item(i).SubItems(0).Text
                 DapiSpeak(name, 5000)
-                index.Text = name
                 CheckHoldsNow = Now
                 elapsed = CheckHoldsNow.Subtract(CheckHoldsStart)
                 While elapsed.TotalMilliseconds < interval
@@ -393,10 +387,8 @@ Partial Public Class Form1
             If ListView1.Items(i).SubItems(6).Text = "" Then
                 ok = False
                 HoldsReminderStart = Now
-                Dim index As System.Windows.Forms.ListViewItem.ListViewSubItem = ListView1.Items.Item(i).SubItems(0)
-                Dim Name As String = CType(index.Text, String)
+                Dim Name As String = ListView1.Items.Item(i).SubItems(0).Text
                 DapiESP(Name, "I have not yet received your Holds, Please send them in now", 5000)
-                index.Text = Name
                 HoldsReminderNow = Now
                 elapsed = HoldsReminderNow.Subtract(HoldsReminderStart)
                 While elapsed.TotalMilliseconds < interval
@@ -416,9 +408,9 @@ Partial Public Class Form1
         If ListView1.SelectedIndices.Count > 0 Then
             Dim Index As Integer = ListView1.SelectedIndices(0)
             Dim name As String = ListView1.Items(Index).SubItems(0).Text
-            If MsgBox("Are you sure you want to Delete " & name.ToString & " ?", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
+            If MsgBox("Are you sure you want to Delete " & name & " ?", MsgBoxStyle.YesNo, Nothing) = MsgBoxResult.Yes Then
                 ListView1.Items.RemoveAt(Index)
-                DapiSpeak(name.ToString & " has been removed from the list", 5000)
+                DapiSpeak(name & " has been removed from the list", 5000)
                 'remove name from avie index
                 Index = Array.IndexOf(myarrday, name)
                 If Not Index = -1 Then
@@ -444,7 +436,6 @@ Partial Public Class Form1
 
             If Not ListView1.Items(Index).SubItems(1).Text = "" And Not ListView1.Items(Index).SubItems(2).Text = "" And Not ListView1.Items(Index).SubItems(3).Text = "" Then
                 'make sure there is a spin to re-give !
-                name = ListView1.Items(Index).SubItems(0).Text 'find the name
                 name = ListView1.Items(Index).SubItems(0).Text 'find the name
                 Dim card1 As Integer = CInt(ListView1.Items(Index).SubItems(1).Text)
                 Dim card2 As Integer = CInt(ListView1.Items(Index).SubItems(2).Text)
@@ -493,13 +484,13 @@ Partial Public Class Form1
                 If Button_NextRound.Text = "2nd Spin" Then
                     ' Each card is wrapped as "xxx" plus its two digits, followed by ":xx", the
                     ' score and "x". The score is not padded.
-                    response = "FIRST:xxx" & Card1text.ToString & "xxx" & Card2text.ToString & "xxx" & Card3text.ToString & "xxx" & _
-                    Card4text.ToString & "xxx" & Card5text.ToString & ":xx" & score.ToString & "x"
+                    response = "FIRST:xxx" & Card1text & "xxx" & Card2text & "xxx" & Card3text & "xxx" & _
+                    Card4text & "xxx" & Card5text & ":xx" & score.ToString & "x"
                     DapiESP(name, response, 5000)
                 ElseIf Button_NextRound.Text = "Next Round" Then
 
-                    response = "FINAL:xxx" & Card1text.ToString & "xxx" & Card2text.ToString & "xxx" & Card3text.ToString & "xxx" & _
-                    Card4text.ToString & "xxx" & Card5text.ToString & ":xx" & score.ToString & "x"
+                    response = "FINAL:xxx" & Card1text & "xxx" & Card2text & "xxx" & Card3text & "xxx" & _
+                    Card4text & "xxx" & Card5text & ":xx" & score.ToString & "x"
                     DapiESP(name, response, 5000)
                 Else
                     MsgBox("No Spin Data to Say")
@@ -522,10 +513,8 @@ Partial Public Class Form1
             GetHolds()
             Dim Index As Integer = ListView1.SelectedIndices(0)
             If ListView1.Items(Index).SubItems(6).Text = "" Then
-                Dim subItem As System.Windows.Forms.ListViewItem.ListViewSubItem = ListView1.Items.Item(Index).SubItems(0)
-                Dim Name As String = CType(subItem.Text, String)
+                Dim Name As String = ListView1.Items.Item(Index).SubItems(0).Text
                 DapiESP(Name, "I have not yet received your Holds, Please send them in now", 5000)
-                subItem.Text = Name
             Else
                 MsgBox("Holds already received")
             End If
@@ -543,7 +532,7 @@ Partial Public Class Form1
             ' Uses the same caption state as MI_ReSendRolls to decide whether to announce the
             ' first or the last deal.
             If Button_NextRound.Text = "2nd Spin" Then
-                line = ListView1.Items(Index).SubItems(0).Text.ToString & "'s 1st Deal was - " + _
+                line = ListView1.Items(Index).SubItems(0).Text & "'s 1st Deal was - " + _
                 Returnitem(CInt(ListView1.Items(Index).SubItems(1).Text)) + ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(2).Text)) + _
                 ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(3).Text)) + ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(4).Text)) + _
                 ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(5).Text))
@@ -552,7 +541,7 @@ Partial Public Class Form1
 
             ElseIf Button_NextRound.Text = "Next Round" Then
 
-                line = ListView1.Items(Index).SubItems(0).Text.ToString & "'s Last Deal was - " + _
+                line = ListView1.Items(Index).SubItems(0).Text & "'s Last Deal was - " + _
                 Returnitem(CInt(ListView1.Items(Index).SubItems(1).Text)) + ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(2).Text)) + _
                 ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(3).Text)) + ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(4).Text)) + _
                 ", " + Returnitem(CInt(ListView1.Items(Index).SubItems(5).Text))
