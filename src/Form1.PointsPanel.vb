@@ -291,8 +291,8 @@ Partial Public Class Form1
     Private Function say_roundpoints()
 
         Dim myarrpoints As String
-        Dim i As Object = 1
-        Dim marky As Object
+        Dim i As Integer = 1
+        Dim marky As Integer
         If Not DapiIsVZThere() Then
             MsgBox("VZones is not running")
         Else
@@ -318,8 +318,8 @@ Partial Public Class Form1
                 ' InStr returns 0 and Mid gets a negative length.
                 While i < (rtb_pointsround.TextLength)
                     RoundPointsStart = Now
-                    marky = InStr(CInt(i), rtb_pointsround.Text, vbLf, vbBinaryCompare)
-                    myarrpoints = Mid(rtb_pointsround.Text, CInt(i), CInt(marky - i))
+                    marky = InStr(i, rtb_pointsround.Text, vbLf, vbBinaryCompare)
+                    myarrpoints = Mid(rtb_pointsround.Text, i, marky - i)
                     DapiSpeak(myarrpoints, 5000)
                     RoundPointsNow = Now
                     ts = RoundPointsNow.Subtract(RoundPointsStart)
@@ -337,8 +337,8 @@ Partial Public Class Form1
 
     Private Function say_daypoints()
         Dim myarrpoints As String
-        Dim i As Object = 1
-        Dim marky As Object
+        Dim i As Integer = 1
+        Dim marky As Integer
         If Not DapiIsVZThere() Then
             MsgBox("VZones is not running")
         Else
@@ -358,8 +358,8 @@ Partial Public Class Form1
                 End While
                 While i < (rtb_pointsday.TextLength)
                     DayPointsStart = Now
-                    marky = InStr(CInt(i), rtb_pointsday.Text, vbLf, vbBinaryCompare)
-                    myarrpoints = Mid(rtb_pointsday.Text, CInt(i), CInt(marky - i))
+                    marky = InStr(i, rtb_pointsday.Text, vbLf, vbBinaryCompare)
+                    myarrpoints = Mid(rtb_pointsday.Text, i, marky - i)
                     DapiSpeak(myarrpoints, 5000)
                     DayPointsNow = Now
                     ts = DayPointsNow.Subtract(DayPointsStart)
@@ -377,8 +377,8 @@ Partial Public Class Form1
 
     Private Function say_monthpoints()
         Dim myarrpoints As String
-        Dim i As Object = 1
-        Dim marky As Object
+        Dim i As Integer = 1
+        Dim marky As Integer
         If Not DapiIsVZThere() Then
             MsgBox("VZones is not running")
         Else
@@ -396,8 +396,8 @@ Partial Public Class Form1
                 End While
                 While i < (rtb_pointsmonth.TextLength)
                     MonthPointsStart = Now
-                    marky = InStr(CInt(i), rtb_pointsmonth.Text, vbLf, vbBinaryCompare)
-                    myarrpoints = Mid(rtb_pointsmonth.Text, CInt(i), CInt(marky - i))
+                    marky = InStr(i, rtb_pointsmonth.Text, vbLf, vbBinaryCompare)
+                    myarrpoints = Mid(rtb_pointsmonth.Text, i, marky - i)
                     DapiSpeak(myarrpoints, 5000)
                     MonthPointsNow = Now
                     ts = MonthPointsNow.Subtract(MonthPointsStart)
