@@ -242,22 +242,22 @@ Partial Public Class Form1
         End If
     End Function
     Private Function loadpointsfile(ByVal filename As String) As Object
-        Dim i, z, n, pts, y, k, p, x As Integer
+        Dim i, z, n, pts, WeekHeader, RoundHeader, DailyHeader, MonthlyHeader As Integer
         RTB_Points.Clear()
 
         If Not filename = "" Then
             RTB_Points.LoadFile(filename, RichTextBoxStreamType.PlainText)
             If Not RTB_Points.Text.EndsWith(vbLf) Then RTB_Points.AppendText(vbLf)
-            k = InStr(1, RTB_Points.Text, "============Round Points===============")
-            p = InStr(1, RTB_Points.Text, "============Daily Points===============")
-            x = InStr(1, RTB_Points.Text, "===========Monthly Points==============")
-            y = InStr(1, RTB_Points.Text, "=========Week by Week Points============")
-            ' Without a week-by-week header, y becomes the last character. The slice taken further
-            ' down is then under 10 characters and gets cleared.
-            If y < 1 Then
-                y = RTB_Points.TextLength
+            RoundHeader = InStr(1, RTB_Points.Text, "============Round Points===============")
+            DailyHeader = InStr(1, RTB_Points.Text, "============Daily Points===============")
+            MonthlyHeader = InStr(1, RTB_Points.Text, "===========Monthly Points==============")
+            WeekHeader = InStr(1, RTB_Points.Text, "=========Week by Week Points============")
+            ' Without a week-by-week header, WeekHeader becomes the last character. The slice taken
+            ' further down is then under 10 characters and gets cleared.
+            If WeekHeader < 1 Then
+                WeekHeader = RTB_Points.TextLength
             End If
-            If k < 1 Or p < 1 Or x < 1 Then
+            If RoundHeader < 1 Or DailyHeader < 1 Or MonthlyHeader < 1 Then
                 MsgBox("Error Unable to Load, Unsupported File")
             Else
                 Array.Clear(myarround, 0, myarround.Length)
@@ -270,13 +270,13 @@ Partial Public Class Form1
                 Array.Clear(myarrmonth2, 0, myarrmonth2.Length)
 
                 ' Position 41 is the first character after the round header. The header is 39
-                ' characters plus one line feed, and it must start the file, because k is not used
-                ' here.
+                ' characters plus one line feed, and it must start the file, because RoundHeader is
+                ' not used here.
                 i = 41
                 ' A gap of 40 or less means the section is only its header with no rows.
-                If p - k > 40 Then
+                If DailyHeader - RoundHeader > 40 Then
                     n = 0
-                    While i < p
+                    While i < DailyHeader
                         ' Each row is "name = points" ending in a line feed. A name containing " =
                         ' " would split wrongly, and points that are not a whole number make CInt
                         ' throw.
@@ -300,8 +300,8 @@ Partial Public Class Form1
                 ' skips that header. If a section is empty, i already sits on the next header and
                 ' the same step works.
                 i = i + 40
-                If x - p > 40 Then
-                    While i < x
+                If MonthlyHeader - DailyHeader > 40 Then
+                    While i < MonthlyHeader
                         z = InStr(i, RTB_Points.Text, " = ")
                         Me.tb_pointsmanual.Text = Mid(RTB_Points.Text, i, z - i)
                         myarrday.SetValue(tb_pointsmanual.Text, n)
@@ -317,8 +317,8 @@ Partial Public Class Form1
 
                 n = 0
                 i = i + 40
-                If y - x > 40 Then
-                    While i < y
+                If WeekHeader - MonthlyHeader > 40 Then
+                    While i < WeekHeader
                         z = InStr(i, RTB_Points.Text, " = ")
                         Me.tb_pointsmanual.Text = Mid(RTB_Points.Text, i, z - i)
                         myarrmonth.SetValue(Me.tb_pointsmanual.Text, n)
@@ -333,7 +333,7 @@ Partial Public Class Form1
                 End If
                 Me.RTB_weekbyweek.Clear()
                 ' Everything from the week-by-week header to the end is kept as raw text.
-                Me.RTB_weekbyweek.Text = Mid(RTB_Points.Text, y)
+                Me.RTB_weekbyweek.Text = Mid(RTB_Points.Text, WeekHeader)
                 If Me.RTB_weekbyweek.TextLength < 10 Then Me.RTB_weekbyweek.Clear()
             End If
         End If
