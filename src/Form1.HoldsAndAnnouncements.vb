@@ -126,39 +126,39 @@ Partial Public Class Form1
             Label_Reel4.Text = Returnitem(ListView1.Items(i).SubItems(4).Text)
             Label_Reel5.Text = Returnitem(ListView1.Items(i).SubItems(5).Text)
             If ListView1.Items(i).SubItems(6).Text <> "" Then
-                Dim w As String
-                w = ListView1.Items(i).SubItems(6).Text
+                Dim holds As String
+                holds = ListView1.Items(i).SubItems(6).Text
                 ' Mid is 1-based, so character n is reel n, and "1" draws that reel inverted as
                 ' held. An empty hold string shows all five reels unheld.
-                If Mid(w, 1, 1) = "1" Then
+                If Mid(holds, 1, 1) = "1" Then
                     Label_Reel1.BackColor = Control.DefaultForeColor
                     Label_Reel1.ForeColor = Control.DefaultBackColor
                 Else
                     Label_Reel1.BackColor = Control.DefaultBackColor
                     Label_Reel1.ForeColor = Control.DefaultForeColor
                 End If
-                If Mid(w, 2, 1) = "1" Then
+                If Mid(holds, 2, 1) = "1" Then
                     Label_Reel2.BackColor = Control.DefaultForeColor
                     Label_Reel2.ForeColor = Control.DefaultBackColor
                 Else
                     Label_Reel2.BackColor = Control.DefaultBackColor
                     Label_Reel2.ForeColor = Control.DefaultForeColor
                 End If
-                If Mid(w, 3, 1) = "1" Then
+                If Mid(holds, 3, 1) = "1" Then
                     Label_Reel3.BackColor = Control.DefaultForeColor
                     Label_Reel3.ForeColor = Control.DefaultBackColor
                 Else
                     Label_Reel3.BackColor = Control.DefaultBackColor
                     Label_Reel3.ForeColor = Control.DefaultForeColor
                 End If
-                If Mid(w, 4, 1) = "1" Then
+                If Mid(holds, 4, 1) = "1" Then
                     Label_Reel4.BackColor = Control.DefaultForeColor
                     Label_Reel4.ForeColor = Control.DefaultBackColor
                 Else
                     Label_Reel4.BackColor = Control.DefaultBackColor
                     Label_Reel4.ForeColor = Control.DefaultForeColor
                 End If
-                If Mid(w, 5, 1) = "1" Then
+                If Mid(holds, 5, 1) = "1" Then
                     Label_Reel5.BackColor = Control.DefaultForeColor
                     Label_Reel5.ForeColor = Control.DefaultBackColor
                 Else
@@ -327,21 +327,21 @@ Partial Public Class Form1
             ' The count runs even when the name was not found. An empty hold string means that
             ' player still has to hold.
             Dim j As Integer
-            Dim HTH As Integer
-            HTH = 0
+            Dim lefttohold As Integer
+            lefttohold = 0
             For j = 0 To ListView1.Items.Count - 1
                 If ListView1.Items.Item(j).SubItems(6).Text = "" Then
                     ' Player needs to hold still
-                    HTH = HTH + 1
+                    lefttohold = lefttohold + 1
                 End If
             Next j
-            SBP_Left2HoldAmount.Text = HTH.ToString
+            SBP_Left2HoldAmount.Text = lefttohold.ToString
 
-            If HTH = 0 Then
+            If lefttohold = 0 Then
                 Label_lefttohold.Text = "All Holds Are In!!"
                 Label_lefttohold.ForeColor = Color.Green
             Else
-                Label_lefttohold.Text = "Left To Hold = " & HTH.ToString
+                Label_lefttohold.Text = "Left To Hold = " & lefttohold.ToString
                 Label_lefttohold.ForeColor = Control.DefaultForeColor
             End If
 

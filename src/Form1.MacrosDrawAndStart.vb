@@ -360,7 +360,7 @@ Partial Public Class Form1
         End If
         Dim Beginstring As String
         Dim textposition As Integer
-        Dim noOfReturns, placemark, Endposition As Integer
+        Dim nextcopy, placemark, Endposition As Integer
         tries = 0
         Beginstring = " * PokerSlots Hoster by Marlowe " & version_no & " * "
 
@@ -429,15 +429,15 @@ Partial Public Class Form1
 
                 If textposition > 0 Then
                     placemark = 0
-                    noOfReturns = 1
+                    nextcopy = 1
                     ' Older copies of the announcement can still be in the chat text, so this
                     ' walks to the last one. Placemark ends on the copy before it, or stays 0 if
                     ' there is only one.
-                    While noOfReturns > 0
-                        noOfReturns = InStr(textposition + 1, RTB_Temp.Text, Beginstring)
-                        If noOfReturns > 0 Then
+                    While nextcopy > 0
+                        nextcopy = InStr(textposition + 1, RTB_Temp.Text, Beginstring)
+                        If nextcopy > 0 Then
                             placemark = textposition
-                            textposition = noOfReturns
+                            textposition = nextcopy
                         End If
                     End While
 
