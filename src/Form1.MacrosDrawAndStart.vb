@@ -344,7 +344,7 @@ Partial Public Class Form1
 
 #Region "Start"
 
-    Private Function Start(ByVal Recoving As Boolean)
+    Private Function Start(ByVal Recovering As Boolean)
         Dim Difference As TimeSpan
         Dim tries As Integer
         MI_Start.Enabled = False
@@ -482,7 +482,7 @@ Partial Public Class Form1
             Button_GameTotal.Enabled = True
             ' Recovery restores the round from the saved file afterwards, so no new round is
             ' started here.
-            If Recoving = False Then
+            If Recovering = False Then
                 StartNextRound()
             End If
             ' Only success returns a value. On failure the function returns Nothing, which the

@@ -7,10 +7,6 @@ Partial Public Class Form1
     Private FirstSpinNow As DateTime
     Private SecondSpinNow As DateTime
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     ''' <summary>
     ''' Runs the round as a three-step cycle keyed on the button caption: "Next Round", then "1st
     ''' Spin", then "2nd Spin", then back to "Next Round". These captions must match the ones
